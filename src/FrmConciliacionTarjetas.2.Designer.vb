@@ -1,0 +1,54 @@
+Partial Class FrmConciliacionTarjetas
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ErrorProvider1 As ErrorProvider
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents cbxTarjeta As ComboBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents dtpFechaHasta As DateTimePicker
+    Friend WithEvents Label7 As Label
+    Friend WithEvents dtpFechaDesde As DateTimePicker
+    Friend WithEvents btnBuscar As Button
+    Friend WithEvents lblTotal As Label
+    Friend WithEvents btnCancelar As Button
+    Friend WithEvents btnGuardar As Button
+    Friend WithEvents lblDeducciones As Label
+    Friend WithEvents lblSubtotal As Label
+    Friend WithEvents cmsALiquidar As ContextMenuStrip
+    Friend WithEvents btnModificarPercepcion As ToolStripMenuItem
+    Friend WithEvents spcTodo As SplitContainer
+    Friend WithEvents gbxDisponibles As GroupBox
+    Friend WithEvents dgvNoConciliados As DataGridView
+    Friend WithEvents lblBuscadorDisp As Label
+    Friend WithEvents pnlBuscarDisp As Panel
+    Friend WithEvents txtBuscarDisp As TextBox
+    Friend WithEvents tmrBuscador As Timer
+    Friend WithEvents spcLiquidar As SplitContainer
+    Friend WithEvents btnExcel As Button
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents btnAgregarCupones As ToolStripButton
+    Friend WithEvents btnEliminarCupones As ToolStripButton
+    Friend WithEvents gbxALiquidar As GroupBox
+    Friend WithEvents dtpFechaPago As DateTimePicker
+    Friend WithEvents dtpFechaLiq As DateTimePicker
+    Friend WithEvents dgvAConciliar As DataGridView
+    Friend WithEvents txtNroLiq As TextBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents gbxGastos As GroupBox
+    Friend WithEvents dgvGastos As DataGridView
+    Friend WithEvents Label5 As Label
+    Friend WithEvents cbxNroComercio As ComboBox
+    Friend WithEvents cbxLote As ComboBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents cmsGastosLiq As ContextMenuStrip
+    Friend WithEvents btnAgregarGastoExtra As ToolStripMenuItem
+    Friend WithEvents btnModificarGastoLiq As ToolStripMenuItem
+    Friend WithEvents btnModificarPromocion As ToolStripMenuItem
+    Friend WithEvents pnlPago As Panel
+    Friend WithEvents btnCheque As Button
+    Friend WithEvents rbtCheque As RadioButton
+    Friend WithEvents rbtCuentaBancaria As RadioButton
+End Class

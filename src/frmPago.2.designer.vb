@@ -1,0 +1,57 @@
+Partial Class FrmPago
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GBPago As GroupBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents cbxFormaPago As ComboBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents btnAceptar As Button
+    Friend WithEvents btnCancelar As Button
+    Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
+    Friend WithEvents GBTarjeta As GroupBox
+    Friend WithEvents cbxTarjeta As ComboBox
+    Friend WithEvents lblLote As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents txtCupon As TextBox
+    Friend WithEvents NUDCuotas As NumericUpDown
+    Friend WithEvents lblCupon As Label
+    Friend WithEvents GBCheque As GroupBox
+    Friend WithEvents dtpVencimiento As DateTimePicker
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents txtNroCheque As TextBox
+    Friend WithEvents lblTitBanco As Label
+    Friend WithEvents txtBanco As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents dtpFechaEmision As DateTimePicker
+    Friend WithEvents erpError As ErrorProvider
+    Friend WithEvents GBCuentaCte As GroupBox
+    Friend WithEvents dtpPrimerVencimiento As DateTimePicker
+    Friend WithEvents lblPrimerVencCtaCte As Label
+    Protected WithEvents txtImporte As TextBox
+    Friend WithEvents cbxPosnet As ComboBox
+    Friend WithEvents lblPosnet As Label
+    Friend WithEvents btoNuevoLote As Button
+    Friend WithEvents cbxLote As ComboBox
+    Friend WithEvents cbxPlan As ComboBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents cbxBanco As ComboBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents lklBilletes As LinkLabel
+    Friend WithEvents dgvPlanesFinanciacion As DataGridView
+    Friend WithEvents btnPrueba As Button
+    Friend WithEvents txtLote As TextBox
+    Friend WithEvents chkDeposito As CheckBox
+    Friend WithEvents GBDeposito As GroupBox
+    Friend WithEvents cbxCuentaDestino As ComboBox
+    Friend WithEvents lblCuentaDestino As Label
+    Friend WithEvents dtpFechahoraPagoCuenta As DateTimePicker
+    Friend WithEvents txtNroReferencia As TextBox
+    Friend WithEvents lblFechaHora As Label
+    Friend WithEvents lblNroRef As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents txtTitularCuenta As TextBox
+    Friend WithEvents GBVale As GroupBox
+End Class
