@@ -1,0 +1,6 @@
+Imports MySql.Data.MySqlClient
+
+Public Class caja
+    Inherits ClsTabla(Of caja)
+
+End Class

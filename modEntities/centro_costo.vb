@@ -1,0 +1,7 @@
+Imports MySql.Data.MySqlClient
+
+Public Class centro_costo
+    Inherits ClsTabla(Of centro_costo)
+
+    Public Property nombre As String
+End Class

@@ -1,0 +1,6 @@
+Imports MySql.Data.MySqlClient
+
+Public Class entidad
+    Inherits ClsTabla(Of entidad)
+
+End Class

@@ -1,0 +1,6 @@
+Imports MySql.Data.MySqlClient
+
+Public Class log
+    Inherits ClsTabla(Of log)
+
+End Class

@@ -1,0 +1,6 @@
+Imports MySql.Data.MySqlClient
+
+Public Class movimiento_estado
+    Inherits ClsTabla(Of movimiento_estado)
+
+End Class

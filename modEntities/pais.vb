@@ -1,0 +1,6 @@
+Imports MySql.Data.MySqlClient
+
+Public Class pais
+    Inherits ClsTabla(Of pais)
+
+End Class

@@ -1,0 +1,6 @@
+Imports MySql.Data.MySqlClient
+
+Public Class proveedor
+    Inherits ClsTabla(Of proveedor)
+
+End Class

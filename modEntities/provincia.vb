@@ -1,0 +1,7 @@
+Imports MySql.Data.MySqlClient
+
+Public Class provincia
+    Inherits ClsTabla(Of provincia)
+
+    Public Property pais_id As Integer
+End Class

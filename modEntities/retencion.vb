@@ -1,0 +1,7 @@
+Imports MySql.Data.MySqlClient
+
+Public Class retencion
+    Inherits ClsTabla(Of retencion)
+
+    Public Property tipo As String
+End Class

@@ -1,0 +1,19 @@
+Imports MySql.Data.MySqlClient
+
+Public Class tarjeta_promocion_percepcion
+    Inherits ClsTabla(Of tarjeta_promocion_percepcion)
+
+    Public Property tarjeta_percepcion_id As Integer
+    Public Property tarjeta_promocion_id As Integer
+
+    Private _Tarjeta_promocion As tarjeta_promocion
+    Public Property Tarjeta_promocion As tarjeta_promocion
+        Get
+            Return Cargar(_Tarjeta_promocion, tarjeta_promocion_id)
+        End Get
+        Set(value As tarjeta_promocion)
+            _Tarjeta_promocion = value
+            If value IsNot Nothing AndAlso value.id <> 0 Then tarjeta_promocion_id = value.id
+        End Set
+    End Property
+End Class

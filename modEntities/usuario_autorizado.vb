@@ -1,0 +1,6 @@
+Imports MySql.Data.MySqlClient
+
+Public Class usuario_autorizado
+    Inherits ClsTabla(Of usuario_autorizado)
+
+End Class
