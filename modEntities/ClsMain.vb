@@ -47,3 +47,18 @@ Public Class ClsMain
         Return LastDay()
     End Function
 End Class
+
+''' <summary>The session dates for files that use them unqualified without importing ClsMain.</summary>
+Public Module Fechas
+    Public ReadOnly Property FechaHoy As Date
+        Get
+            Return ClsMain.FechaHoy
+        End Get
+    End Property
+
+    Public ReadOnly Property FechaHora As Date
+        Get
+            Return ClsMain.FechaHora
+        End Get
+    End Property
+End Module

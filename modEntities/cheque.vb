@@ -15,6 +15,13 @@ Public Class cheque
     Public Property titular_cuenta As String
     Public Property vencimiento As Date
 
+    ''' <summary>The cheque's latest movement.</summary>
+    Public ReadOnly Property vUltimoMovimiento As cheque_movimiento
+        Get
+            Return If(cheque_movimiento.FillList("cheque_id = @p0 ORDER BY fechahora DESC, id DESC LIMIT 1", Nothing, id).FirstOrDefault(), New cheque_movimiento)
+        End Get
+    End Property
+
     Private _Pago As pago
     Public Property Pago As pago
         Get

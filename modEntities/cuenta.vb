@@ -9,4 +9,10 @@ Public Class cuenta
     Public Sub FillBycuenta(id As Integer, conn As MySqlConnection)
         FillBy(id, conn)
     End Sub
+
+    Public ReadOnly Property v_IdDescripcion As String
+        Get
+            Return id & " - " & descripcion
+        End Get
+    End Property
 End Class

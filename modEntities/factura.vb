@@ -7,6 +7,14 @@ Public Class factura
     Public Property conciliado As Boolean
     Public Property fecha As Date
     Public Property nro_factura As String
+    ''' <summary>FACTURA, NOTA DE DEBITO, PREFACTURA...</summary>
+    Public Property tipo_comprobante As String
+
+    Public ReadOnly Property v_isPreFactura As Boolean
+        Get
+            Return tipo_comprobante = "PREFACTURA"
+        End Get
+    End Property
 
     Private _Cliente As cliente
     Public Property Cliente As cliente

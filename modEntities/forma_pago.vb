@@ -11,6 +11,40 @@ Public Class forma_pago
     Public Property operacion_conciliada As String
     Public Property orden As Integer
     Public Property tipo As String
+    ''' <summary>Extra settings (see dbCOLUMNS): comprobante, vuelto, excluir_consumidor_final, tarjeta_tipo, cliente_cat.</summary>
+    Public Property adicional As String
+
+    ''' <summary>True when the adicional nombre holds valor (one of its values, ignoring case).</summary>
+    Public Function hasAdicional(nombre As String, valor As Object) As Boolean
+        Return dbCOLUMNS.Adicionales(adicional, nombre).Exists(Function(v) v.Equals(CStr(valor), StringComparison.OrdinalIgnoreCase))
+    End Function
+
+    ''' <summary>The form can be used to give change (vuelto).</summary>
+    Public ReadOnly Property vAdicVuelto As Boolean
+        Get
+            Return hasAdicional("vuelto", 1)
+        End Get
+    End Property
+
+    ''' <summary>The form is not offered to the final-consumer client.</summary>
+    Public ReadOnly Property vExcluirConsumidorFinal As Boolean
+        Get
+            Return hasAdicional("excluir_consumidor_final", 1)
+        End Get
+    End Property
+
+    ''' <summary>The card type (tarjeta.tipo) the form accepts; empty for any.</summary>
+    Public ReadOnly Property vTarjetaTipo As String
+        Get
+            Return If(dbCOLUMNS.Adicionales(adicional, "tarjeta_tipo").FirstOrDefault(), "")
+        End Get
+    End Property
+
+    Public ReadOnly Property vNombreCombinacion As String
+        Get
+            Return nombre & If(npCombinable, "", " (no combinable)")
+        End Get
+    End Property
 
     Private _Cuenta As cuenta
     Public Property Cuenta As cuenta

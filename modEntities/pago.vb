@@ -13,6 +13,47 @@ Public Class pago
     Public Property tarjeta_liquidacion_id As Integer
     Public Property vuelto As Boolean
 
+    ''' <summary>The importe (in the currency of the payment form) in pesos.</summary>
+    Public Function ImportePesos() As Decimal
+        Return Forma_pago.Moneda.Cotizar(importe)
+    End Function
+
+    ''' <summary>Total in pesos with the surcharge (recargo, a percentage) of the plan.</summary>
+    Public ReadOnly Property v_total As Decimal
+        Get
+            Return ImportePesos() * (1 + recargo / 100)
+        End Get
+    End Property
+
+    ''' <summary>Amount in pesos of each instalment.</summary>
+    Public ReadOnly Property v_importe_cuota As Decimal
+        Get
+            Return v_total / vCuotas
+        End Get
+    End Property
+
+    ''' <summary>First instalment, in the currency of the payment: it takes the rounding of the others.</summary>
+    Public ReadOnly Property PrimerCuota As Decimal
+        Get
+            Return pago_ctacte.PrimerCuota(importe * (1 + recargo / 100), vCuotas, Forma_pago.Moneda)
+        End Get
+    End Property
+
+    Public ReadOnly Property v_PrimerVencimiento As Date
+        Get
+            Return PagoCtaCte.vencimiento
+        End Get
+    End Property
+
+    ''' <summary>Instalments of the payment, by its form (current account, vale or card); at least 1.</summary>
+    Private ReadOnly Property vCuotas As Integer
+        Get
+            Dim tipo As String = If(Forma_pago.tipo, "").ToUpper
+            Dim n As Integer = If(tipo.Contains("CTA CTE"), PagoCtaCte.cuotas, If(tipo.Contains("VALE"), PagoVale.cuotas, If(tipo.Contains("TARJETA"), PagoTarjeta.cuotas, 1)))
+            Return Math.Max(n, 1)
+        End Get
+    End Property
+
     Private _v_lst_Billete As List(Of billete)
     Public Property v_lst_Billete As List(Of billete)
         Get

@@ -4,6 +4,7 @@ Public Class pago_gift_card
     Inherits ClsTabla(Of pago_gift_card)
 
     Public Property gift_card_id As Integer
+    Public Property pago_id As Integer
 
     Private _GiftCard As gift_card
     Public Property GiftCard As gift_card

@@ -8,7 +8,6 @@ Public Class pago_tarjeta
     Public Property cuotas As Integer
     Public Property cupon As Integer
     Public Property fecha As Date
-    Public Property importe As Decimal
     Public Property lote As Integer
     Public Property lote_id As Integer
     Public Property pago_id As Integer
@@ -23,6 +22,149 @@ Public Class pago_tarjeta
     Public Property v_cuentaIdOriginal As Integer
     Public Property v_descripcionLog As String
     Public Property v_Promocion As tarjeta_promocion
+    ''' <summary>Extra settings (see dbCOLUMNS): posnet_id.</summary>
+    Public Property adicional As String
+
+    ''' <summary>Name of the adicional that keeps the posnet the coupon was entered on.</summary>
+    Public Shared ReadOnly Property vNombreAdicPosnetId As String
+        Get
+            Return "posnet_id"
+        End Get
+    End Property
+
+    Public Sub setAdicional(nombre As String, valor As Object)
+        adicional = dbCOLUMNS.setAdicional(adicional, nombre, valor)
+    End Sub
+
+    Public ReadOnly Property vAdicPosnetId As Integer
+        Get
+            Return Val(dbCOLUMNS.Adicionales(adicional, vNombreAdicPosnetId).FirstOrDefault())
+        End Get
+    End Property
+
+    ''' <summary>The coupon amount: the amount of its payment.</summary>
+    Public ReadOnly Property importe As Decimal
+        Get
+            Return Pago.importe
+        End Get
+    End Property
+
+    ''' <summary>The amount less the merchant's share of the promotion (porcentaje_comercio).</summary>
+    Public ReadOnly Property v_importe_descontado As Decimal
+        Get
+            Return importe - Math.Round(importe * porcentaje_comercio / 100, 2)
+        End Get
+    End Property
+
+    ''' <summary>What the card pays: the amount less the coupon's costs.</summary>
+    Public ReadOnly Property v_importe_neto As Decimal
+        Get
+            Return importe - lst_TarjetaCuponGastos.Sum(Function(g) g.importe)
+        End Get
+    End Property
+
+    Public ReadOnly Property v_controlado As Boolean
+        Get
+            Return controlado <> Date.MinValue
+        End Get
+    End Property
+
+    ''' <summary>Batch and coupon numbers, the voucher of the coupon's ledger lines.</summary>
+    Public ReadOnly Property v_cuponLote As String
+        Get
+            Return lote & "/" & cupon
+        End Get
+    End Property
+
+    ''' <summary>The invoice or receipt the coupon was paid in.</summary>
+    Public ReadOnly Property v_comprobante As String
+        Get
+            If Pago.factura_id > 0 Then Return "FACTURA " & Pago.Factura.nro_factura
+            If Pago.recibo_id > 0 Then Return "RECIBO " & Pago.Recibo.nro_recibo
+            Return ""
+        End Get
+    End Property
+
+    Public ReadOnly Property v_fecha As String
+        Get
+            Return fecha.ToShortDateString
+        End Get
+    End Property
+
+    Public ReadOnly Property v_plan As String
+        Get
+            Return Tarjeta_Cobro.plan
+        End Get
+    End Property
+
+    Public ReadOnly Property v_porcentajes As String
+        Get
+            Return String.Format("B {0:0.##}% C {1:0.##}% T {2:0.##}%", porcentaje_banco, porcentaje_comercio, porcentaje_tarjeta)
+        End Get
+    End Property
+
+    Public ReadOnly Property v_TarjetaNombre As String
+        Get
+            Return Tarjeta_Cobro.Tarjeta.nombre
+        End Get
+    End Property
+
+    ''' <summary>The coupon is held by the session's branch: that of its last movement, or of its batch's posnet.</summary>
+    Public ReadOnly Property v_EnSucursal As Boolean
+        Get
+            Dim ultimo = lst_MovimientoComprobante.OrderBy(Function(m) m.fechahora).ThenBy(Function(m) m.id).LastOrDefault()
+            Return If(ultimo IsNot Nothing, ultimo.sucursal_id, Lote_.Posnet.sucursal_id) = ClsVariablesSesion.Instancia.Sucursal.id
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' When the card pays the coupon: plans of type DIAS after pago_dias days; FECHA CIERRE plans on
+    ''' dia_cobro of the month after the closing (dia_cierre) that follows the coupon date.
+    ''' </summary>
+    Public ReadOnly Property FechadeCobro As Date
+        Get
+            With Tarjeta_Cobro
+                If If(.tipo, "").Contains("FECHA CIERRE") Then
+                    Dim cobro As Date = If(fecha.Day <= .dia_cierre, fecha, fecha.AddMonths(1)).AddMonths(1)
+                    Return New Date(cobro.Year, cobro.Month, Math.Min(Math.Max(.dia_cobro, 1), Date.DaysInMonth(cobro.Year, cobro.Month)))
+                End If
+                Return fecha.Date.AddDays(.pago_dias)
+            End With
+        End Get
+    End Property
+
+    Public Shared Function CantidadPagosPlan(tarjetaCobroId As Integer) As Integer
+        Return FillList("tarjeta_cobro_id = @p0", Nothing, tarjetaCobroId).Count
+    End Function
+
+    ''' <summary>Loads the last coupon entered with that plan (leaves this one as it is when there is none).</summary>
+    Public Sub FillPagoTarjetaByCobroID(tarjetaCobroId As Integer, conn As MySqlConnection)
+        Dim pt As pago_tarjeta = FillList("tarjeta_cobro_id = @p0 ORDER BY id DESC LIMIT 1", conn, tarjetaCobroId).FirstOrDefault()
+        If pt IsNot Nothing Then RestaurarDesde(pt)
+    End Sub
+
+    Public Function FillListByLoteId(conn As MySqlConnection, loteId As Integer) As List(Of pago_tarjeta)
+        Return FillList("lote_id = @p0", conn, loteId)
+    End Function
+
+    ''' <summary>
+    ''' Coupons dated desde..hasta of the card (and of the merchant's posnets when tarjetaComercioId
+    ''' is not 0). soloActivos: whose payment still exists; soloNoConciliados: not yet in a
+    ''' settlement; enCartera: still in the session's branch, not transferred nor settled;
+    ''' soloControlados: checked against the batch; soloNoAnulados: without a movement of state
+    ''' ANULADO. cajaId is not used: no table of this module links a coupon to a cash box.
+    ''' </summary>
+    Public Shared Function FillListByParameters(conn As MySqlConnection, desde As Date, hasta As Date, tarjetaId As Integer, tarjetaComercioId As Integer, soloActivos As Boolean, soloNoConciliados As Boolean, enCartera As Boolean, soloControlados As Boolean, soloNoAnulados As Boolean, cajaId As Integer) As List(Of pago_tarjeta)
+        Dim sql As String = "SELECT pt.* FROM pago_tarjeta pt JOIN tarjeta_cobro tc ON tc.id = pt.tarjeta_cobro_id LEFT JOIN lote l ON l.id = pt.lote_id " &
+            "WHERE pt.fecha >= @p0 AND pt.fecha < @p1 AND (@p2 = 0 OR tc.tarjeta_id = @p2) " &
+            "AND (@p3 = 0 OR l.posnet_id IN (SELECT posnet_id FROM tarjeta_comercio_posnet WHERE tarjeta_comercio_id = @p3))"
+        If soloActivos Then sql &= " AND pt.pago_id IN (SELECT id FROM pago)"
+        If soloNoConciliados OrElse enCartera Then sql &= " AND NOT pt.conciliado"
+        If enCartera Then sql &= " AND pt.id NOT IN (SELECT pago_tarjeta_id FROM transferencia_linea WHERE pago_tarjeta_id IS NOT NULL) AND l.posnet_id IN (SELECT id FROM posnet WHERE sucursal_id = @p4)"
+        If soloControlados Then sql &= " AND pt.controlado IS NOT NULL"
+        If soloNoAnulados Then sql &= " AND pt.id NOT IN (SELECT mc.pago_tarjeta_id FROM movimiento_comprobante mc JOIN movimiento_estado me ON me.id = mc.movimiento_estado_id WHERE me.estado = 'ANULADO' AND mc.pago_tarjeta_id IS NOT NULL)"
+        Return FillListBySql(sql & " ORDER BY pt.fecha, pt.cupon", conn, desde.Date, hasta.Date.AddDays(1), tarjetaId, tarjetaComercioId, ClsVariablesSesion.Instancia.Sucursal.id)
+    End Function
 
     Private _Lote_ As lote
     Public Property Lote_ As lote

@@ -56,4 +56,48 @@ Public Class posnet
     Public Sub FillByposnet(id As Integer, conn As MySqlConnection)
         FillBy(id, conn)
     End Sub
+    Public Shared Function TienePagosTarjeta(posnetId As Integer, conn As MySqlConnection) As Boolean
+        Return pago_tarjeta.FillList("lote_id IN (SELECT id FROM lote WHERE posnet_id = @p0) LIMIT 1", conn, posnetId).Any()
+    End Function
+
+    ''' <summary>Looks in lst_Lote, which also holds the batches opened on screen and not yet saved.</summary>
+    Public Function ExisteNroLote(nroLote As String) As Boolean
+        Return GetLote(nroLote) IsNot Nothing
+    End Function
+
+    ''' <summary>The last batch of this terminal with that number (from lst_Lote), or Nothing.</summary>
+    Public Function GetLote(nroLote As String) As lote
+        Return lst_Lote.FindLast(Function(l) l.nro_lote = Val(nroLote))
+    End Function
+
+    ''' <summary>A new list, read from the database, of this terminal's batches still open.</summary>
+    Public ReadOnly Property LotesAbierto As List(Of lote)
+        Get
+            Return lote.FillList("posnet_id = @p0 AND fecha_cierre IS NULL ORDER BY nro_lote", Nothing, id)
+        End Get
+    End Property
+
+    Public ReadOnly Property v_Nro_Descripcion As String
+        Get
+            Return nro_posnet & " - " & descripcion
+        End Get
+    End Property
+
+    Public ReadOnly Property vSucursal As String
+        Get
+            Return Sucursal.nombre
+        End Get
+    End Property
+
+    Public ReadOnly Property vLocalidad As String
+        Get
+            Return Localidad.nombre
+        End Get
+    End Property
+
+    Public ReadOnly Property vProvincia As String
+        Get
+            Return Localidad.Provincia.nombre
+        End Get
+    End Property
 End Class

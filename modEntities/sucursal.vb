@@ -33,4 +33,9 @@ Public Class sucursal
     Public Sub FillBysucursal(id As Integer, conn As MySqlConnection)
         FillBy(id, conn)
     End Sub
+    Public ReadOnly Property v_EmpresaSucursal As String
+        Get
+            Return Empresa.razonsocial & " - " & nombre
+        End Get
+    End Property
 End Class

@@ -43,9 +43,13 @@ Public Class tarjeta
     End Property
 
     Private _lst_TarjetaBanco As List(Of tarjeta_banco)
+    ''' <summary>The banks linked to the card; a link removed keeps its row with a baja date and is left out.</summary>
     Public Property lst_TarjetaBanco As List(Of tarjeta_banco)
         Get
-            Return CargarLista(_lst_TarjetaBanco, "tarjeta_id")
+            If _lst_TarjetaBanco Is Nothing Then
+                _lst_TarjetaBanco = If(id = 0, New List(Of tarjeta_banco), tarjeta_banco.FillList("tarjeta_id = @p0 AND baja IS NULL", Nothing, id))
+            End If
+            Return _lst_TarjetaBanco
         End Get
         Set(value As List(Of tarjeta_banco))
             _lst_TarjetaBanco = value
@@ -80,5 +84,25 @@ Public Class tarjeta
         Set(value As List(Of tarjeta_cuenta))
             _lst_TarjetaCuenta = value
         End Set
+    End Property
+
+    Public ReadOnly Property v_bancos As String
+        Get
+            Return String.Join(", ", lst_TarjetaBanco.Where(Function(tb) tb.EstadoFila <> "D").Select(Function(tb) tb.Banco.nombre))
+        End Get
+    End Property
+
+    Public ReadOnly Property v_nrosComercio As String
+        Get
+            Return String.Join(", ", lst_TarjetaComercio.Select(Function(tc) tc.nro_comercio))
+        End Get
+    End Property
+
+    ''' <summary>The account where the card deposits for the session's company: that of its first merchant with an account of the company.</summary>
+    Public ReadOnly Property v_CuentaBancaria_Empresa As banco_sucursal_cuenta
+        Get
+            Dim tc = lst_TarjetaComercio.Find(Function(c) c.banco_sucursal_cuenta_id <> 0 AndAlso c.BancoSucursalCuenta.empresa_id = ClsVariablesSesion.Instancia.Empresa.id)
+            Return If(tc Is Nothing, New banco_sucursal_cuenta, tc.BancoSucursalCuenta)
+        End Get
     End Property
 End Class

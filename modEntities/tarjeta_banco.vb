@@ -29,4 +29,10 @@ Public Class tarjeta_banco
             If value IsNot Nothing AndAlso value.id <> 0 Then tarjeta_id = value.id
         End Set
     End Property
+
+    Public ReadOnly Property v_banco As String
+        Get
+            Return Banco.nombre
+        End Get
+    End Property
 End Class

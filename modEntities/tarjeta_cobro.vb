@@ -65,4 +65,74 @@ Public Class tarjeta_cobro
             _lst_TarjetaCuenta = value
         End Set
     End Property
+
+    Public Function v_valido(localidadId As Integer, Optional fecha As Date = Nothing) As Boolean
+        Return tarjeta_cuenta.Vigente(localidad_id, desde, hasta, localidadId, fecha)
+    End Function
+
+    Public Function get_v_valido(localidadId As Integer, Optional fecha As Date = Nothing) As Boolean
+        Return v_valido(localidadId, fecha)
+    End Function
+
+    ''' <summary>Total to pay for importe in this plan: with its surcharge (recargo %) when conInteres.</summary>
+    Public Function vImporteTotal(importe As Decimal, conInteres As Boolean) As Decimal
+        Return If(conInteres, importe * (1 + recargo / 100), importe)
+    End Function
+
+    Public Function vImporteCuota(importe As Decimal, conInteres As Boolean) As Decimal
+        Return vImporteTotal(importe, conInteres) / Math.Max(cuota, 1)
+    End Function
+
+    ''' <summary>The promotion marked predeterminada for this plan; an empty one (id 0) when there is none.</summary>
+    Public Function v_PromocionPredeterminada() As tarjeta_promocion
+        Dim tpp = lst_tarjeta_promocion_plan.Find(Function(p) p.predeterminada)
+        Return If(tpp Is Nothing, New tarjeta_promocion, tpp.Tarjeta_promocion)
+    End Function
+
+    Private _v_mejor_promocion As tarjeta_promocion
+    ''' <summary>What CargarMejorPromocion chose; an empty promotion (id 0) when none applies.</summary>
+    Public ReadOnly Property v_mejor_promocion As tarjeta_promocion
+        Get
+            If _v_mejor_promocion Is Nothing Then _v_mejor_promocion = New tarjeta_promocion
+            Return _v_mejor_promocion
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Chooses, among this plan's promotions in force on v_fecha_cupon (today when unset), those whose
+    ''' banks include v_tarjeta_banco and whose merchants include v_tarjeta_comercio (a promotion with no
+    ''' bank or no merchant linked applies to any), the one with the highest total percentage; on a tie
+    ''' the plan's predeterminada.
+    ''' </summary>
+    Public Sub CargarMejorPromocion()
+        Dim fecha As Date = If(v_fecha_cupon = Date.MinValue, ClsMain.FechaHoy, v_fecha_cupon)
+        Dim bancoId As Integer = If(v_tarjeta_banco Is Nothing, 0, v_tarjeta_banco.id)
+        Dim comercioId As Integer = If(v_tarjeta_comercio Is Nothing, 0, v_tarjeta_comercio.id)
+        _v_mejor_promocion = (From pp In lst_tarjeta_promocion_plan
+                              Let p = pp.Tarjeta_promocion
+                              Where p.id <> 0 AndAlso p.vVigente(fecha) AndAlso
+                                  (p.lst_TarjetaBancoPromocion.Count = 0 OrElse p.lst_TarjetaBancoPromocion.Exists(Function(b) b.tarjeta_banco_id = bancoId)) AndAlso
+                                  (p.lst_TarjetaPromocionComercio.Count = 0 OrElse p.lst_TarjetaPromocionComercio.Exists(Function(c) c.tarjeta_comercio_id = comercioId))
+                              Order By p.v_porcentaje_total Descending, pp.predeterminada Descending
+                              Select p).FirstOrDefault()
+    End Sub
+
+    ''' <summary>The plan's name followed by its best promotion, as the payment screens list it.</summary>
+    Public ReadOnly Property v_plan_promocion As String
+        Get
+            Return plan & If(v_mejor_promocion.id = 0, "", " - " & v_mejor_promocion.nombre)
+        End Get
+    End Property
+
+    Public ReadOnly Property vPlanPromoCombinacion As String
+        Get
+            Return v_plan_promocion & If(npCombinable, "", " (no combinable)")
+        End Get
+    End Property
+
+    Public ReadOnly Property v_localidad As String
+        Get
+            Return If(localidad_id = 0, "", Localidad.nombre)
+        End Get
+    End Property
 End Class

@@ -38,4 +38,16 @@ Public Class tarjeta_comercio
             _lst_TarjetaPromocionComercio = value
         End Set
     End Property
+
+    Public ReadOnly Property vBancoSucursalCuenta As String
+        Get
+            Return BancoSucursalCuenta.v_Descripcion
+        End Get
+    End Property
+
+    Public ReadOnly Property v_Posnets As String
+        Get
+            Return String.Join(", ", lst_TarjetacomercioPosnet.Where(Function(p) p.EstadoFila <> "D").Select(Function(p) p.Posnet.v_Nro_Descripcion))
+        End Get
+    End Property
 End Class

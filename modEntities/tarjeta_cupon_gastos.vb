@@ -29,4 +29,9 @@ Public Class tarjeta_cupon_gastos
             If value IsNot Nothing AndAlso value.id <> 0 Then tarjeta_percepcion_id = value.id
         End Set
     End Property
+
+    Public Shared Function FillListByPagoTarjetaIds(ids As List(Of Integer), conn As MySqlConnection) As List(Of tarjeta_cupon_gastos)
+        If ids.Count = 0 Then Return New List(Of tarjeta_cupon_gastos)
+        Return FillList("pago_tarjeta_id IN (" & String.Join(",", ids) & ")", conn)
+    End Function
 End Class

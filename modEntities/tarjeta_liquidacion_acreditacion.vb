@@ -6,7 +6,6 @@ Public Class tarjeta_liquidacion_acreditacion
     Public Property importe As Decimal
     Public Property ingreso_tipo_id As Integer
     Public Property tarjeta_liquidacion_id As Integer
-    Public Property Id As Integer
 
     Private _Ingreso_tipo As ingreso_tipo
     Public Property Ingreso_tipo As ingreso_tipo

@@ -29,4 +29,9 @@ Public Class tarjeta_liquidacion_gastos_extra
             If value IsNot Nothing AndAlso value.id <> 0 Then impuesto_id = value.id
         End Set
     End Property
+
+    Public Shared Function FillListByTarjetaLiquidacionIds(ids As List(Of Integer), conn As MySqlConnection) As List(Of tarjeta_liquidacion_gastos_extra)
+        If ids.Count = 0 Then Return New List(Of tarjeta_liquidacion_gastos_extra)
+        Return FillList("tarjeta_liquidacion_id IN (" & String.Join(",", ids) & ")", conn)
+    End Function
 End Class

@@ -24,4 +24,9 @@ Public Class tarjeta_liquidacion_linea
             If value IsNot Nothing AndAlso value.id <> 0 Then pago_tarjeta_id = value.id
         End Set
     End Property
+
+    Public Shared Function FillListByTarjetaLiquidacionIds(ids As List(Of Integer), conn As MySqlConnection) As List(Of tarjeta_liquidacion_linea)
+        If ids.Count = 0 Then Return New List(Of tarjeta_liquidacion_linea)
+        Return FillList("tarjeta_liquidacion_id IN (" & String.Join(",", ids) & ")", conn)
+    End Function
 End Class

@@ -30,4 +30,11 @@ Public Class tarjeta_percepcion
             _lst_TarjetaLiquidacionGastos = value
         End Set
     End Property
+
+    Private _Centro_costo As centro_costo
+    Public ReadOnly Property vCentroCosto As String
+        Get
+            Return Cargar(_Centro_costo, centro_costo_id).nombre
+        End Get
+    End Property
 End Class

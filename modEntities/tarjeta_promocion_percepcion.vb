@@ -16,4 +16,15 @@ Public Class tarjeta_promocion_percepcion
             If value IsNot Nothing AndAlso value.id <> 0 Then tarjeta_promocion_id = value.id
         End Set
     End Property
+
+    Private _Tarjeta_percepcion As tarjeta_percepcion
+    Public Property Tarjeta_percepcion As tarjeta_percepcion
+        Get
+            Return Cargar(_Tarjeta_percepcion, tarjeta_percepcion_id)
+        End Get
+        Set(value As tarjeta_percepcion)
+            _Tarjeta_percepcion = value
+            If value IsNot Nothing AndAlso value.id <> 0 Then tarjeta_percepcion_id = value.id
+        End Set
+    End Property
 End Class

@@ -1,3 +1,4 @@
+Imports modCuentas
 Imports System.ComponentModel
 Imports modEntidad.clsEntidad
 Imports modEntidad.clsEntidad.Estados

@@ -1,3 +1,4 @@
+Imports modFunciones
 Imports System.Windows.Forms
 Imports System.Threading
 Imports modEntities.ClsEnumerados

@@ -23,7 +23,7 @@ Partial Public Class FrmTarjeta
     Dim bgsTarjetaCuenta As New BindingSource
 
     Dim Cls As New ClsTarjeta
-    Dim clsFx As New modFunciones.ClsCalculos(Nothing)
+    Dim clsFx As New ClsCalculos(Nothing)
 
 #Region "Events"
     Private Sub FrmTarjeta_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -6,13 +6,7 @@ Partial Public Class FrmPago
     Inherits System.Windows.Forms.Form
 
 #Region "Declaraciones"
-    Private lst_pagosTarj As New List(Of modEntities.pago_tarjeta)
-    Private cuotasCCxDef As Int32 = 0
-    ''' <summary>
-    ''' Nullable, so Nothing can stand apart from an explicit True or False.
-    ''' </summary>
-    Public Property Conciliado As Boolean?
-    Public Property ComprobanteFormaPago As String = ""
+    ' lst_pagosTarj, cuotasCCxDef, Conciliado and ComprobanteFormaPago are declared once, in FrmPago.3.vb.
 #End Region
 #Region "constructores"
 

@@ -1,0 +1,48 @@
+Imports modEntities
+
+''' <summary>
+''' The module's dark theme: dark forms with white text, grids with flat headers, and the named
+''' colors the screens ask for. Cell colors are left as each designer set them, because the
+''' screens repaint rows back to those colors.
+''' </summary>
+Public Class ClsEstilo
+    Private Shared ReadOnly Fondo As Color = Color.FromArgb(48, 48, 48)
+    Private Shared ReadOnly Linea As Color = Color.FromArgb(84, 84, 84)
+
+    Private Shared ReadOnly Colores As New Dictionary(Of String, Color) From {
+        {"ColorResaltado2", Color.LightSkyBlue},
+        {"SEMAFORO_ROJO", Color.Tomato},
+        {"SEMAFORO_VERDE", Color.YellowGreen},
+        {"SEMAFORO_NARANJA", Color.Orange},
+        {"SEMAFORO_GRIS", Color.DarkGray},
+        {"SEMAFORO_AZUL", Color.DeepSkyBlue}}
+
+    Public Shared Sub AplicarEstilo(frm As Form, ses As ClsVariablesSesion)
+        frm.BackColor = Fondo
+        frm.ForeColor = Color.White
+        AplicarControles(frm)
+    End Sub
+
+    Private Shared Sub AplicarControles(padre As Control)
+        For Each ctrl As Control In padre.Controls
+            If TypeOf ctrl Is DataGridView Then AplicarGrilla(DirectCast(ctrl, DataGridView))
+            AplicarControles(ctrl)
+        Next
+    End Sub
+
+    Private Shared Sub AplicarGrilla(dgv As DataGridView)
+        dgv.EnableHeadersVisualStyles = False
+        dgv.GridColor = Linea
+        For Each estilo In {dgv.ColumnHeadersDefaultCellStyle, dgv.RowHeadersDefaultCellStyle}
+            estilo.BackColor = Fondo
+            estilo.ForeColor = Color.White
+            estilo.SelectionBackColor = Linea
+            estilo.SelectionForeColor = Color.White
+        Next
+    End Sub
+
+    ''' <summary>Sets the property of ctrl to the named theme color; an unknown name leaves it as it was.</summary>
+    Public Shared Sub AplicarPropiedad(ctrl As Control, propiedad As String, estilo As String)
+        If Colores.ContainsKey(estilo) Then CallByName(ctrl, propiedad, CallType.Set, Colores(estilo))
+    End Sub
+End Class
