@@ -7,7 +7,9 @@ INSERT IGNORE INTO localidad (id, nombre, provincia_id) VALUES (1, 'LA PLATA', 1
 INSERT IGNORE INTO sucursal (id, empresa_id, entidad_id, localidad_id, nombre) VALUES (1, 1, 1, 1, 'CASA CENTRAL'), (2, 1, 2, 3, 'SUCURSAL CORDOBA');
 INSERT IGNORE INTO usuario (id, entidad_id, apellido, nombre, clave) VALUES (1, 1, 'ADMIN', 'USUARIO', 'admin'), (2, 2, 'CAJERO', 'USUARIO', 'cajero');
 INSERT IGNORE INTO caja (id, nombre, sucursal_id) VALUES (1, 'CAJA 1', 1);
-INSERT IGNORE INTO caja_operacion (id, caja_id, fecha_apertura, fecha_cierre, usuario_id) VALUES (1, 1, '2026-01-01 08:00:00', NULL, 1);
+-- The open cash-box session is the day's (DlgCupones asks for one opened today).
+INSERT INTO caja_operacion (id, caja_id, fecha_apertura, fecha_cierre, usuario_id) VALUES (1, 1, CURDATE() + INTERVAL 8 HOUR, NULL, 1)
+  ON DUPLICATE KEY UPDATE fecha_apertura = IF(fecha_cierre IS NULL, CURDATE() + INTERVAL 8 HOUR, fecha_apertura);
 INSERT IGNORE INTO moneda (id, nombre, simbolo, cotizacion, moneda_base_id) VALUES (1, 'PESO', '$', 1, 0), (2, 'DOLAR', 'U$S', 1000, 1);
 INSERT IGNORE INTO billete (id, denominacion, nro_serie, moneda_id, sucursal_id) VALUES
   (1, 100, 'A0001', 1, 1), (2, 100, 'A0002', 1, 1), (3, 200, 'B0001', 1, 1), (4, 500, 'C0001', 1, 1), (5, 1000, 'D0001', 1, 1), (6, 100, 'U0001', 2, 1);
@@ -16,7 +18,7 @@ INSERT IGNORE INTO cuenta (id, descripcion, ingreso) VALUES
   (5, 'IVA CREDITO FISCAL', 0), (6, 'PERCEPCIONES IIBB', 0), (7, 'DESCUENTOS PROMOCION TARJETA', 0), (8, 'INTERESES GANADOS', 1),
   (9, 'DEUDORES POR VENTAS', 0), (10, 'OTROS INGRESOS', 1), (11, 'RETENCIONES SUFRIDAS', 0), (12, 'VALES A COBRAR', 0),
   (13, 'GIFT CARDS', 0), (14, 'CUENTAS DIGITALES', 0), (15, 'VALORES A DEPOSITAR', 0), (51110023, 'TARJETAS EN CARTERA', 0);
-INSERT IGNORE INTO centro_costo (id, nombre) VALUES (1, 'ADMINISTRACION'), (2, 'VENTAS');
+INSERT IGNORE INTO centro_costo (id, entidad_id, nombre) VALUES (1, 30, 'ADMINISTRACION'), (2, 31, 'VENTAS');
 INSERT IGNORE INTO gasto_tipo (id, centro_costo_id, cuenta_id, descripcion, pertenece) VALUES (1, 1, 4, 'GASTOS BANCARIOS', 'GASTOS TARJETA'), (2, 1, 4, 'SELLADOS', 'GASTOS TARJETA');
 INSERT IGNORE INTO ingreso_tipo (id, centro_costo_id, cuenta_id, descripcion) VALUES (1, 1, 10, 'AJUSTE A FAVOR'), (2, 1, 8, 'INTERESES');
 INSERT IGNORE INTO impuesto (id, cuenta_id, grupo, tipo) VALUES (1, 5, 'IVA', 'CREDITO'), (2, 6, 'IIBB', 'CREDITO');
@@ -51,7 +53,8 @@ INSERT IGNORE INTO cfg_configuracion (id, formulario, propiedad, valor) VALUES (
 INSERT IGNORE INTO parametro (id, nombre, valor, descripcion, acceso, modulo) VALUES
   (1, 'CUENTA PROMOCION TARJETA', '7', 'Cuenta contable del descuento de promocion de tarjetas', 1, 'TARJETAS'),
   (2, 'CONTROL DE CUPONES POR SUCURSAL', '0', 'Indica se el control de cupones se realiza en cada sucursal o en administracion se controla todo', 0, ''),
-  (3, 'TARJETA_LIQUIDACION_EFECTIVO', 'NO', 'Especifica si en las liquidaciones de tarjeta puede recibir efectivo.', 0, '');
+  (3, 'TARJETA_LIQUIDACION_EFECTIVO', 'NO', 'Especifica si en las liquidaciones de tarjeta puede recibir efectivo.', 0, ''),
+  (40, 'USA GIFT CARD', '1', '1 = se pueden cobrar ventas con gift card', 0, '');
 INSERT IGNORE INTO usuario_autorizado (id, usuario_id, permiso, descripcion) VALUES
   (1, 1, 'MODIFICAR_CUPON', 'Modificar un cupon de tarjeta'),
   (2, 1, 'MODIFICAR LIQUIDACION', 'Modificar una liquidacion de tarjeta'),

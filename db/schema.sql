@@ -6,6 +6,7 @@ CREATE TABLE IF NOT EXISTS `clspago` (
 CREATE TABLE IF NOT EXISTS `convenio` (
   `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
   `entidad_id` INT NULL,
+  `empresa_id` INT NULL,
   `nombre` VARCHAR(255) NULL,
   `tipo_comprobante` VARCHAR(255) NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
@@ -59,6 +60,7 @@ CREATE TABLE IF NOT EXISTS `caracteristica` (
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 CREATE TABLE IF NOT EXISTS `centro_costo` (
   `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  `entidad_id` INT NULL,
   `nombre` VARCHAR(255) NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 CREATE TABLE IF NOT EXISTS `cfg_configuracion` (

@@ -4,6 +4,8 @@ Public Class Convenio
     Inherits ClsTabla(Of Convenio)
 
     Public Property entidad_id As Integer
+    ''' <summary>Company the agreement is authorised for.</summary>
+    Public Property empresa_id As Integer
     Public Property nombre As String
     Public Property npCombinable As Boolean
     ''' <summary>UNICO: one voucher number for every instalment; otherwise consecutive numbers.</summary>

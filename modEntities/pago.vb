@@ -92,8 +92,8 @@ Public Class pago
             Return Cargar(_Forma_pago, forma_pago_id)
         End Get
         Set(value As forma_pago)
+            ' The id is not synced: FrmPago shows the form chosen in its combo without changing the payment's own until Accept.
             _Forma_pago = value
-            If value IsNot Nothing AndAlso value.id <> 0 Then forma_pago_id = value.id
         End Set
     End Property
 

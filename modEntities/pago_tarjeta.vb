@@ -4,7 +4,8 @@ Public Class pago_tarjeta
     Inherits ClsTabla(Of pago_tarjeta)
 
     Public Property conciliado As Boolean
-    Public Property controlado As Date
+    ''' <summary>When the coupon was checked against its batch; 1900-01-01 while it is not (DlgControlCupon).</summary>
+    Public Property controlado As Date = #1/1/1900#
     Public Property cuotas As Integer
     Public Property cupon As Integer
     Public Property fecha As Date
@@ -21,7 +22,16 @@ Public Class pago_tarjeta
     Public Property vencimiento As Date
     Public Property v_cuentaIdOriginal As Integer
     Public Property v_descripcionLog As String
+    Private _v_Promocion As tarjeta_promocion
+    ''' <summary>The promotion the sale screen chose; when none was set, the coupon's stored one.</summary>
     Public Property v_Promocion As tarjeta_promocion
+        Get
+            Return If(_v_Promocion, Tarjeta_Promocion)
+        End Get
+        Set(value As tarjeta_promocion)
+            _v_Promocion = value
+        End Set
+    End Property
     ''' <summary>Extra settings (see dbCOLUMNS): posnet_id.</summary>
     Public Property adicional As String
 
@@ -65,7 +75,7 @@ Public Class pago_tarjeta
 
     Public ReadOnly Property v_controlado As Boolean
         Get
-            Return controlado <> Date.MinValue
+            Return controlado > #1/1/1900#
         End Get
     End Property
 
@@ -161,7 +171,7 @@ Public Class pago_tarjeta
         If soloActivos Then sql &= " AND pt.pago_id IN (SELECT id FROM pago)"
         If soloNoConciliados OrElse enCartera Then sql &= " AND NOT pt.conciliado"
         If enCartera Then sql &= " AND pt.id NOT IN (SELECT pago_tarjeta_id FROM transferencia_linea WHERE pago_tarjeta_id IS NOT NULL) AND l.posnet_id IN (SELECT id FROM posnet WHERE sucursal_id = @p4)"
-        If soloControlados Then sql &= " AND pt.controlado IS NOT NULL"
+        If soloControlados Then sql &= " AND pt.controlado > '1900-01-01'"
         If soloNoAnulados Then sql &= " AND pt.id NOT IN (SELECT mc.pago_tarjeta_id FROM movimiento_comprobante mc JOIN movimiento_estado me ON me.id = mc.movimiento_estado_id WHERE me.estado = 'ANULADO' AND mc.pago_tarjeta_id IS NOT NULL)"
         Return FillListBySql(sql & " ORDER BY pt.fecha, pt.cupon", conn, desde.Date, hasta.Date.AddDays(1), tarjetaId, tarjetaComercioId, ClsVariablesSesion.Instancia.Sucursal.id)
     End Function

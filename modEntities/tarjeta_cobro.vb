@@ -99,22 +99,26 @@ Public Class tarjeta_cobro
     End Property
 
     ''' <summary>
-    ''' Chooses, among this plan's promotions in force on v_fecha_cupon (today when unset), those whose
-    ''' banks include v_tarjeta_banco and whose merchants include v_tarjeta_comercio (a promotion with no
-    ''' bank or no merchant linked applies to any), the one with the highest total percentage; on a tie
-    ''' the plan's predeterminada.
+    ''' This plan's promotions in force on fecha whose banks include bancoId and whose merchants include
+    ''' comercioId; a promotion with no bank or no merchant linked applies to any.
+    ''' </summary>
+    Public Function PromocionesValidas(fecha As Date, bancoId As Integer, comercioId As Integer) As List(Of tarjeta_promocion_plan)
+        Return lst_tarjeta_promocion_plan.Where(Function(pp) pp.Tarjeta_promocion.id <> 0 AndAlso pp.Tarjeta_promocion.vVigente(fecha) AndAlso
+                                                    (pp.Tarjeta_promocion.lst_TarjetaBancoPromocion.Count = 0 OrElse pp.Tarjeta_promocion.lst_TarjetaBancoPromocion.Exists(Function(b) b.tarjeta_banco_id = bancoId)) AndAlso
+                                                    (pp.Tarjeta_promocion.lst_TarjetaPromocionComercio.Count = 0 OrElse pp.Tarjeta_promocion.lst_TarjetaPromocionComercio.Exists(Function(c) c.tarjeta_comercio_id = comercioId))).ToList()
+    End Function
+
+    ''' <summary>
+    ''' Chooses, among PromocionesValidas on v_fecha_cupon (today when unset) for v_tarjeta_banco and
+    ''' v_tarjeta_comercio, the one with the highest total percentage; on a tie the plan's predeterminada.
     ''' </summary>
     Public Sub CargarMejorPromocion()
         Dim fecha As Date = If(v_fecha_cupon = Date.MinValue, ClsMain.FechaHoy, v_fecha_cupon)
         Dim bancoId As Integer = If(v_tarjeta_banco Is Nothing, 0, v_tarjeta_banco.id)
         Dim comercioId As Integer = If(v_tarjeta_comercio Is Nothing, 0, v_tarjeta_comercio.id)
-        _v_mejor_promocion = (From pp In lst_tarjeta_promocion_plan
-                              Let p = pp.Tarjeta_promocion
-                              Where p.id <> 0 AndAlso p.vVigente(fecha) AndAlso
-                                  (p.lst_TarjetaBancoPromocion.Count = 0 OrElse p.lst_TarjetaBancoPromocion.Exists(Function(b) b.tarjeta_banco_id = bancoId)) AndAlso
-                                  (p.lst_TarjetaPromocionComercio.Count = 0 OrElse p.lst_TarjetaPromocionComercio.Exists(Function(c) c.tarjeta_comercio_id = comercioId))
-                              Order By p.v_porcentaje_total Descending, pp.predeterminada Descending
-                              Select p).FirstOrDefault()
+        _v_mejor_promocion = (From pp In PromocionesValidas(fecha, bancoId, comercioId)
+                              Order By pp.Tarjeta_promocion.v_porcentaje_total Descending, pp.predeterminada Descending
+                              Select pp.Tarjeta_promocion).FirstOrDefault()
     End Sub
 
     ''' <summary>The plan's name followed by its best promotion, as the payment screens list it.</summary>

@@ -319,7 +319,7 @@ Public Class ClsCalculos
       Dim aVarsNoNum As String() = System.Text.RegularExpressions.Regex.Split(aX, "[\s+\-\+\*\/\^]")
       For av = 0 To aVarsNoNum.Length - 1
         Dim vr = aVarsNoNum(av)
-        If Not IsNumeric(vr) Then
+        If Not IsNumeric(vr) AndAlso vr <> "" Then
           If vr.StartsWith("[Σ") Then
             fx = fx.Replace(vr, Sumatoria(vr, tarj))
           Else
@@ -336,7 +336,7 @@ Public Class ClsCalculos
       Dim aVars As String() = System.Text.RegularExpressions.Regex.Split(fx, "[\s+\-\+\*\/\^]")
       For Each va In aVars
         Dim vaSinParentesis = System.Text.RegularExpressions.Regex.Replace(va, "[\(\)]", "")
-        If Not IsNumeric(vaSinParentesis) Then
+        If Not IsNumeric(vaSinParentesis) AndAlso vaSinParentesis <> "" Then
           Throw New Exception("Existe un error en la formula" & vbNewLine & va)
         End If
       Next

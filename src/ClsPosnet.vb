@@ -42,6 +42,7 @@ Public Class ClsPosnet
                     ' An unknown row state shows a warning and returns False with nothing written.
                     Case Else
                         MessageBox.Show("No se ha guardado el posnet.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        gettrn.Rollback()
                         Return False
                 End Select
             End With

@@ -519,8 +519,8 @@ Public Class ClsTarjeta
 
 
     Sub FindTarjeta(ByVal txt As String)
-        ' Only the card name is lowercased, so txt must already be lowercase to match.
-        LstTarjeta = ClsEnumerados.Instancia.lst_tarjeta.Where(Function(t) t.nombre.ToLower.Contains(txt)).ToList
+        ' Both sides are lowercased, so the match ignores case.
+        LstTarjeta = ClsEnumerados.Instancia.lst_tarjeta.Where(Function(t) t.nombre.ToLower.Contains(txt.ToLower)).ToList
     End Sub
 
     Sub PersistirTarjeta()
@@ -1587,6 +1587,14 @@ Public Class ClsTarjeta
         End If
         If table.Columns.Count = 0 Then
             CrearColumnasFijas()
+            ' Mono maps a grid's columns to the data only when the grid's DataSource is set, not when
+            ' its BindingSource changes list, so the grid is bound again to the new table.
+            If TypeOf grilla.DataSource Is BindingSource Then
+                Dim bs As BindingSource = grilla.DataSource
+                bs.DataSource = table
+                grilla.DataSource = Nothing
+                grilla.DataSource = bs
+            End If
         End If
 
         table.Rows.Clear()
@@ -1828,6 +1836,8 @@ Public Class ClsTarjeta
             If Not d Is Nothing Then
                 With TarjetaLiquidacion.ChequeMovimiento()
                     .cheque_id = Cheque.id
+                    ' The movement keeps the saved cheque, so the list repaints the row with it.
+                    .Cheque = Cheque
                     .sucursal_id = ClsVariablesSesion.Instancia.Sucursal.id
                     .movimiento_estado_id = movimiento_estado.getIdEstado("INGRESO", "INGRESO")
                     .tarjeta_liquidacion_id = TarjetaLiquidacion.id

@@ -4,6 +4,7 @@ Public Class DlgBilletes
     Private cls As New ClsBilletes
     Private bgsBilletes As New BindingSource
     Private Limite As Decimal
+    Private lstSeleccion As List(Of billete)
     Public Sub New(clsVarSes As ClsVariablesSesion, Optional ImporteLimite As Decimal = 0, Optional Mon As moneda = Nothing, Optional lstBlackList As List(Of billete) = Nothing)
         InitializeComponent()
         ' Sets the shared session instance that ClsEstilo.AplicarEstilo reads in Load.
@@ -13,12 +14,23 @@ Public Class DlgBilletes
         cls.lstBlackBilletes = lstBlackList
 
     End Sub
+    ''' <summary>FrmPago's call: the payment's notes come selected. Change (vuelto) and the last flag choose nothing different here.</summary>
+    Public Sub New(Mon As moneda, ImporteLimite As Decimal, lstBilletes As List(Of billete), vuelto As Boolean, lstBlackList As List(Of billete), soloLectura As Boolean)
+        Me.New(ClsVariablesSesion.Instancia, ImporteLimite, Mon, lstBlackList)
+        lstSeleccion = lstBilletes
+    End Sub
     Private Sub GlgBilletes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Only the designer columns, bound by DataPropertyName, are shown.
         dgvBilletes.AutoGenerateColumns = False
         ClsEstilo.AplicarEstilo(Me, ClsVariablesSesion.Instancia)
         dgvBilletes.DataSource = bgsBilletes
         cargargrilla()
+        If lstSeleccion IsNot Nothing Then
+            dgvBilletes.ClearSelection()
+            For Each row As DataGridViewRow In dgvBilletes.Rows
+                row.Selected = lstSeleccion.Exists(Function(b) b.id = DirectCast(row.DataBoundItem, billete).id)
+            Next
+        End If
     End Sub
     Public Sub cargargrilla()
         cls.CargarListaBilletes(cls.Moneda)
@@ -42,9 +54,9 @@ Public Class DlgBilletes
         If txtNSerie.Text <> "" Then
             ' Case-insensitive substring match on the serial number. An empty box restores the
             ' full list.
-            dgvBilletes.DataSource = cls.lstBillete.Where(Function(b) b.nro_serie.ToLower().Contains(txtNSerie.Text.ToLower())).ToList()
+            bgsBilletes.DataSource = cls.lstBillete.Where(Function(b) b.nro_serie.ToLower().Contains(txtNSerie.Text.ToLower())).ToList()
         Else
-            dgvBilletes.DataSource = cls.lstBillete
+            bgsBilletes.DataSource = cls.lstBillete
         End If
     End Sub
 
@@ -91,5 +103,9 @@ Public Class DlgBilletes
         End If
     End Sub
 
+    Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
+        Me.DialogResult = DialogResult.Cancel
+        Close()
+    End Sub
 
 End Class

@@ -538,7 +538,7 @@ Partial Class DlgControlCupon
         'colNetodgvPagosTarj
         '
         Me.colNetodgvPagosTarj.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
-        Me.colNetodgvPagosTarj.DataPropertyName = "v_total_neto"
+        Me.colNetodgvPagosTarj.DataPropertyName = "v_importe_neto"
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle3.Format = "N2"
         DataGridViewCellStyle3.NullValue = Nothing

@@ -113,9 +113,9 @@ Public Class DlgControlCupon
     Private Sub dgvLotes_SelectionChanged(sender As Object, e As EventArgs) Handles dgvLotes.SelectionChanged
         If Me.dgvLotes.CurrentRow IsNot Nothing Then
             Me.Cls.Lote = Me.dgvLotes.CurrentRow.DataBoundItem
-            ' Only coupons with v_EnSucursal are shown, ordered by card name and then coupon
-            ' number. Colouring and coupon search both index into this same list.
-            Me.clsTarj.lstCuponesDisponibles = Me.Cls.Lote.lst_PagosTarjeta.Where(Function(pt) pt.v_EnSucursal).OrderBy(Function(pt) pt.v_TarjetaNombre).ThenBy(Function(pt) pt.cupon).ToList
+            ' Only coupons with v_EnSucursal are shown, ordered by date (as CuponesSource sorts the
+            ' grid), card name and coupon number. Colouring and coupon search both index into this same list.
+            Me.clsTarj.lstCuponesDisponibles = Me.Cls.Lote.lst_PagosTarjeta.Where(Function(pt) pt.v_EnSucursal).OrderBy(Function(pt) pt.fecha).ThenBy(Function(pt) pt.v_TarjetaNombre).ThenBy(Function(pt) pt.cupon).ToList
 
             Me.bgsCupones.DataSource = Me.clsTarj.CuponesSource(Me.clsTarj.lstCuponesDisponibles, dgvPagosTarj)
             Me.dgvPagosTarj.DataSource = bgsCupones
@@ -196,6 +196,7 @@ Public Class DlgControlCupon
                     Dim index As Integer = Me.Cls.Lote.lst_PagosTarjeta.IndexOf(Me.Cls.PagoTarjeta)
                     Me.Cls.Lote.lst_PagosTarjeta(index) = DirectCast(editarPago.Tag, pago).PagoTarjeta
                     Me.Cls.Lote.lst_PagosTarjeta(index).Pago = editarPago.Tag
+                    Me.Cls.Lote.lst_PagosTarjeta(index).EstadoFila = "U"
                 End If
                 dgvLotes_SelectionChanged(Nothing, Nothing)
             End With
@@ -217,7 +218,7 @@ Public Class DlgControlCupon
             ' MultiSelect is off, so at most one row is read. The id stays 0 when no row is
             ' selected.
             For Each r As DataGridViewRow In dgvPagosTarj.SelectedRows
-                id = CInt(r.Cells(Me.colId.Name).Value)
+                If Not IsDBNull(r.Cells(Me.colId.Name).Value) Then id = CInt(r.Cells(Me.colId.Name).Value)
             Next
             Me.Cls.PagoTarjeta = Me.Cls.Lote.lst_PagosTarjeta.Find(Function(x) x.id = id)
         Else

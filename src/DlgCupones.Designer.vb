@@ -289,7 +289,7 @@ Partial Class DlgCupones
         'colNetodgvPagosTarj
         '
         Me.colNetodgvPagosTarj.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
-        Me.colNetodgvPagosTarj.DataPropertyName = "v_total_neto"
+        Me.colNetodgvPagosTarj.DataPropertyName = "v_importe_neto"
         Me.colNetodgvPagosTarj.HeaderText = "Total Neto"
         Me.colNetodgvPagosTarj.Name = "colNetodgvPagosTarj"
         Me.colNetodgvPagosTarj.ReadOnly = True

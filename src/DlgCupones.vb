@@ -100,7 +100,8 @@ Public Class DlgCupones
         If enCartera AndAlso Not ClsVariablesSesion.Instancia.Usuario.CajaValida(True) Then Exit Sub
 
         clsTarj.BuscarCuponesDisponibles(dtpDesdeBuscar.Value, dtpHastaBuscar.Value, enCartera, soloNoConciliados, soloControlados, False)
-        bgsCupones.DataSource = clsTarj.lstCuponesDisponibles
+        dgvPagosTarj.DataSource = Nothing
+        bgsCupones.DataSource = clsTarj.lstCuponesDisponibles.FindAll(Function(pt) Not cbxPosnetBuscar.Available OrElse pt.Lote_.posnet_id = cbxPosnetBuscar.ComboBox.SelectedValue)
         dgvPagosTarj.DataSource = bgsCupones
 
     End Sub

@@ -106,14 +106,12 @@ Partial Class DlgLotes
         Me.btnNuevoLote.Name = "btnNuevoLote"
         Me.btnNuevoLote.Size = New System.Drawing.Size(204, 22)
         Me.btnNuevoLote.Text = "Cupones de Nuevo Lote"
-        Me.btnNuevoLote.Visible = False
         '
         'btnCargarCupones
         '
         Me.btnCargarCupones.Name = "btnCargarCupones"
         Me.btnCargarCupones.Size = New System.Drawing.Size(204, 22)
         Me.btnCargarCupones.Text = "Agregar Cupones al Lote"
-        Me.btnCargarCupones.Visible = False
         '
         'ToolStrip2
         '
@@ -387,7 +385,7 @@ Partial Class DlgLotes
         'colNetodgvPagosTarj
         '
         Me.colNetodgvPagosTarj.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
-        Me.colNetodgvPagosTarj.DataPropertyName = "v_total_neto"
+        Me.colNetodgvPagosTarj.DataPropertyName = "v_importe_neto"
         Me.colNetodgvPagosTarj.HeaderText = "Total Neto"
         Me.colNetodgvPagosTarj.Name = "colNetodgvPagosTarj"
         Me.colNetodgvPagosTarj.ReadOnly = True

@@ -193,9 +193,9 @@ resto:
     Private Sub dgvLotes_SelectionChanged(sender As Object, e As EventArgs) Handles dgvLotes.SelectionChanged
         If dgvLotes.CurrentRow IsNot Nothing Then
             Cls.Lote = dgvLotes.CurrentRow.DataBoundItem
-            ' Vouchers are sorted by card name and then by voucher number.
-            ' dgvPagosTarj_SelectionChanged indexes into this same sorted list.
-            clsTarj.lstCuponesDisponibles = CType(dgvLotes.CurrentRow.DataBoundItem, modEntities.lote).lst_PagosTarjeta.OrderBy(Function(pt) pt.v_TarjetaNombre).ThenBy(Function(pt) pt.cupon).ToList
+            ' Vouchers are sorted by date (as CuponesSource sorts the grid), card name and voucher
+            ' number. dgvPagosTarj_SelectionChanged indexes into this same sorted list.
+            clsTarj.lstCuponesDisponibles = CType(dgvLotes.CurrentRow.DataBoundItem, modEntities.lote).lst_PagosTarjeta.OrderBy(Function(pt) pt.fecha).ThenBy(Function(pt) pt.v_TarjetaNombre).ThenBy(Function(pt) pt.cupon).ToList
             bgsCupones.DataSource = clsTarj.CuponesSource(clsTarj.lstCuponesDisponibles, dgvPagosTarj)
             dgvPagosTarj.DataSource = bgsCupones
         Else
@@ -225,6 +225,7 @@ resto:
                     Cls.Lote.lst_PagosTarjeta(ind) = CType(pform.Tag, modEntities.pago).PagoTarjeta
                     ' Links the new voucher back to the payment that the payment form returned.
                     Cls.Lote.lst_PagosTarjeta(ind).Pago = CType(pform.Tag, modEntities.pago)
+                    Cls.Lote.lst_PagosTarjeta(ind).EstadoFila = "U"
 
                     ' This flag ends up True only when the commit succeeded. The message and the
                     ' reload run only in that case.
@@ -272,6 +273,11 @@ resto:
 
             e.Cancel = True
         End If
+    End Sub
+
+    Private Sub btnNuevoLote_Click(sender As Object, e As EventArgs) Handles btnNuevoLote.Click, btnCargarCupones.Click
+        If sender Is btnNuevoLote Then Call New FrmCupones().ShowDialog() Else Call New FrmCupones(Cls.Lote).ShowDialog()
+        BuscarLotes(True)
     End Sub
 
     Private Sub dgvLotes_DoubleClick(sender As Object, e As EventArgs) Handles dgvLotes.DoubleClick

@@ -119,7 +119,14 @@ Public Class Form1
 
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         'Pagos
+        Dim frmPagoTarj As New FrmPagoTarjeta
+        frmPagoTarj.Show()
+    End Sub
 
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        'LIQUIDACION TARJETA
+        Dim frmLiquidacion As New FrmConciliacionTarjetas
+        frmLiquidacion.Show()
     End Sub
 
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
@@ -145,7 +152,8 @@ Public Class Form1
         Dim p As New pago_prov
         p.forma_pago_id = 3
         p.importe = 300
-
+        Dim dlgBillete As New DlgBilletes(ClsVariablesSesion.Instancia, p.importe, p.Forma_pago.Moneda)
+        dlgBillete.Show()
     End Sub
 
     Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click

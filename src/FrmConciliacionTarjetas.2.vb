@@ -49,14 +49,17 @@ Partial Public Class FrmConciliacionTarjetas
         dtpFechaDesde.Value = Cls.FirstDay()
         dtpFechaHasta.Value = Cls.LastDay()
 
+        ' The lists go in first: Mono maps a grid's columns only when the grid's DataSource is set.
+        bgsGastos.DataSource = Cls.getGastosLiquidacion()
+        bgsPagos.DataSource = Cls.TarjetaLiquidacion.lstPago
+
         dgvNoConciliados.DataSource = bgsDisponibles
         dgvAConciliar.DataSource = bgsALiquidar
         dgvGastos.DataSource = bgsGastos
         dgvResumenLote.DataSource = bgsResumenLote
         dgvPagos.DataSource = bgsPagos
-
-        bgsGastos.DataSource = Cls.getGastosLiquidacion()
-        bgsPagos.DataSource = Cls.TarjetaLiquidacion.lstPago
+        ' Mono raises DataBindingComplete only when a grid's DataSource is set, not when its list changes.
+        AddHandler bgsGastos.ListChanged, Sub() CalcularTotales()
 
         With cbxTarjeta
             .DisplayMember = "nombre"
@@ -120,10 +123,8 @@ Partial Public Class FrmConciliacionTarjetas
         If Me.dgvNoConciliados.CurrentRow IsNot Nothing AndAlso dgvNoConciliados.CurrentCell.RowIndex < dgvNoConciliados.RowCount - 1 Then
             Try
                 For Each dgv As DataGridViewRow In dgvNoConciliados.SelectedRows
-                    ' The date cell is read as day/month/year by splitting on "/". For example,
-                    ' "15/03/2024" gives New DateTime(2024, 3, 15). A value without two slashes
-                    ' throws, and coupons already added in this loop stay added.
-                    Cls.AddCuponALiquidar(Cls.lstCuponesDisponibles.Find(Function(item) item.id = dgv.Cells(Me.colDisponiblesId.Name).Value And item.fecha = New DateTime(dgv.Cells(Me.fecha.Name).Value.ToString.Split("/")(2), dgv.Cells(Me.fecha.Name).Value.ToString.Split("/")(1), dgv.Cells(Me.fecha.Name).Value.ToString.Split("/")(0))))
+                    ' The date cell holds the coupon's Date, as CuponesSource fills it.
+                    Cls.AddCuponALiquidar(Cls.lstCuponesDisponibles.Find(Function(item) item.id = dgv.Cells(Me.colDisponiblesId.Name).Value And item.fecha = CDate(dgv.Cells(Me.fecha.Name).Value)))
                 Next
                 ' Called directly with Nothing arguments, so the handler must not use sender or e.
                 cbxLote_SelectedIndexChanged(Nothing, Nothing)

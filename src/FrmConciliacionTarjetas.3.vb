@@ -42,7 +42,7 @@ Partial Public Class FrmConciliacionTarjetas
 
             Try
                 For Each d As DataGridViewRow In dgvAConciliar.SelectedRows
-                    Cls.RemoveCuponAliquidar(Cls.lstCuponesALiquidar.Find(Function(x) x.id = CInt(d.Cells("id").Value)))
+                    Cls.RemoveCuponAliquidar(Cls.lstCuponesALiquidar.Find(Function(x) x.id = CInt(d.Cells(colAliquidarId.Name).Value)))
                 Next
                 cbxLote_SelectedIndexChanged(Nothing, Nothing)
                 bgsDisponibles.DataSource = Cls.CuponesSource(Cls.lstCuponesDisponibles, dgvNoConciliados)
@@ -108,9 +108,8 @@ Partial Public Class FrmConciliacionTarjetas
         If frmCuponGasto.ShowDialog = DialogResult.OK Then
             CType(frmCuponGasto.Tag, tarjeta_cupon_gastos).EstadoFila = "N"c
             Cls.TarjetaLiquidacionLinea.Pago_tarjeta.lst_TarjetaCuponGastos.Add(CType(frmCuponGasto.Tag, tarjeta_cupon_gastos))
-            ' This overwrites the list entry at the binding position, so bgsALiquidar.Position
-            ' must match the index in lstCuponesALiquidar.
-            Cls.lstCuponesALiquidar(bgsALiquidar.Position) = Cls.TarjetaLiquidacionLinea.Pago_tarjeta
+            ' This overwrites the list entry of the line's coupon (the grid is sorted by date).
+            Cls.lstCuponesALiquidar(Cls.lstCuponesALiquidar.FindIndex(Function(x) x.id = Cls.TarjetaLiquidacionLinea.pago_tarjeta_id)) = Cls.TarjetaLiquidacionLinea.Pago_tarjeta
             bgsALiquidar.DataSource = Cls.CuponesSource(Cls.lstCuponesALiquidar, dgvAConciliar)
             PintarCuponesALiquidar()
         End If
@@ -133,10 +132,10 @@ Partial Public Class FrmConciliacionTarjetas
         If frmCuponPromocion.ShowDialog = DialogResult.OK Then
             ' The promotion form returns the edited payment in its Tag. That payment replaces the
             ' line's payment before ActualizarPromocion runs, and is then written back into the
-            ' list at the current position.
+            ' list in place of the line's coupon.
             Cls.TarjetaLiquidacionLinea.Pago_tarjeta = CType(frmCuponPromocion.Tag, pago_tarjeta)
             Cls.ActualizarPromocion()
-            Cls.lstCuponesALiquidar(bgsALiquidar.Position) = Cls.TarjetaLiquidacionLinea.Pago_tarjeta
+            Cls.lstCuponesALiquidar(Cls.lstCuponesALiquidar.FindIndex(Function(x) x.id = Cls.TarjetaLiquidacionLinea.pago_tarjeta_id)) = Cls.TarjetaLiquidacionLinea.Pago_tarjeta
             bgsALiquidar.DataSource = Cls.CuponesSource(Cls.lstCuponesALiquidar, dgvAConciliar)
             ActualizarGrillas(False)
         End If
@@ -160,7 +159,7 @@ Partial Public Class FrmConciliacionTarjetas
         ' and ingresoTipoId decides which list is searched and which form opens, so the order of
         ' these tests matters.
         If tarjetaGasto.percepcionId > 0 Then
-            Dim gasto_liq As tarjeta_liquidacion_gastos = Cls.TarjetaLiquidacion.lst_TarjetaLiquidacionGastos.Find(Function(c) c.Id = CType(tarjetaGasto.Id, Integer))
+            Dim gasto_liq As tarjeta_liquidacion_gastos = Cls.TarjetaLiquidacion.lst_TarjetaLiquidacionGastos.Find(Function(c) c.tarjeta_percepcion_id = CType(tarjetaGasto.percepcionId, Integer))
             If gasto_liq IsNot Nothing Then
 
                 Dim frmTarjetaGastos As New FrmTarjetaLiquidacionGastos(Cls.TarjetaLiquidacion, gasto_liq.Tarjeta_percepcion, Nothing)
@@ -170,7 +169,7 @@ Partial Public Class FrmConciliacionTarjetas
                 End If
             End If
         ElseIf tarjetaGasto.gastoTipoId > 0 Then
-            Dim gasto_liq As tarjeta_liquidacion_gastos_extra = Cls.TarjetaLiquidacion.lst_TarjetaLiquidacionGastosExtra.Find(Function(c) c.Id = CType(tarjetaGasto.Id, Integer))
+            Dim gasto_liq As tarjeta_liquidacion_gastos_extra = Cls.TarjetaLiquidacion.lst_TarjetaLiquidacionGastosExtra.Find(Function(c) c.gasto_tipo_id = CType(tarjetaGasto.gastoTipoId, Integer))
             If gasto_liq IsNot Nothing Then
                 Dim frmTarjetaGastos As New FrmTarjetaLiquidacionGastoExtra(Nothing, Cls.TarjetaLiquidacion, gasto_liq)
                 If frmTarjetaGastos.ShowDialog = DialogResult.OK Then
@@ -180,7 +179,7 @@ Partial Public Class FrmConciliacionTarjetas
             End If
 
         ElseIf tarjetaGasto.ImpuertoID > 0 Then
-            Dim gasto_liq As tarjeta_liquidacion_gastos_extra = Cls.TarjetaLiquidacion.lst_TarjetaLiquidacionGastosExtra.Find(Function(c) c.Id = CType(tarjetaGasto.Id, Integer))
+            Dim gasto_liq As tarjeta_liquidacion_gastos_extra = Cls.TarjetaLiquidacion.lst_TarjetaLiquidacionGastosExtra.Find(Function(c) c.impuesto_id = CType(tarjetaGasto.ImpuertoID, Integer))
             If gasto_liq IsNot Nothing Then
                 Dim frmTarjetaGastos As New FrmTarjetaLiquidacionGastoExtra(Nothing, Cls.TarjetaLiquidacion, gasto_liq)
                 If frmTarjetaGastos.ShowDialog = DialogResult.OK Then
@@ -189,7 +188,7 @@ Partial Public Class FrmConciliacionTarjetas
                 End If
             End If
         ElseIf tarjetaGasto.ingresoTipoId > 0 Then
-            Dim ingreso_liq As tarjeta_liquidacion_acreditacion = Cls.TarjetaLiquidacion.lst_TarjetaLiquidacionAcreditacion.Find(Function(c) c.Id = CType(tarjetaGasto.Id, Integer))
+            Dim ingreso_liq As tarjeta_liquidacion_acreditacion = Cls.TarjetaLiquidacion.lst_TarjetaLiquidacionAcreditacion.Find(Function(c) c.ingreso_tipo_id = CType(tarjetaGasto.ingresoTipoId, Integer))
             Dim frmTarjetaGastos As New FrmTarjetaLiquidacionAcreditacion(ingreso_liq)
             If frmTarjetaGastos.ShowDialog = DialogResult.OK Then
                 CType(frmTarjetaGastos.Tag, tarjeta_liquidacion_acreditacion).EstadoFila = "N"c
@@ -287,10 +286,9 @@ Partial Public Class FrmConciliacionTarjetas
 
     Private Sub cmsALiquidar_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles cmsALiquidar.Opening
         ' The menu is enabled only when the position is before the last row. The settlement line
-        ' is picked by the same index as the grid position, so lst_TarjetaLiquidacionLinea must
-        ' stay in the grid's row order.
+        ' is the one of the current row's coupon id.
         If bgsALiquidar.Position < bgsALiquidar.Count - 1 Then
-            Cls.TarjetaLiquidacionLinea = Cls.TarjetaLiquidacion.lst_TarjetaLiquidacionLinea(bgsALiquidar.Position)
+            Cls.TarjetaLiquidacionLinea = Cls.TarjetaLiquidacion.lst_TarjetaLiquidacionLinea.Find(Function(l) l.pago_tarjeta_id = CInt(CType(bgsALiquidar.Current, DataRowView)("id")))
             cmsALiquidar.Enabled = True
         Else
             cmsALiquidar.Enabled = False

@@ -28,10 +28,9 @@ Partial Public Class FrmConciliacionTarjetas
                     Me.txtBuscarDisp.SelectAll()
                     Me.lblBuscadorDisp.Visible = True
                 Else
-                    ' The position comes from the index in lstCuponesDisponibles, so this binding
-                    ' source must list that collection in the same order. Only the first matching
-                    ' slip is selected.
-                    bgsDisponibles.Position = Cls.lstCuponesDisponibles.IndexOf(resultado.First)
+                    ' The position is that of the row with the coupon's id (the grid is sorted by
+                    ' date). Only the first matching slip is selected.
+                    bgsDisponibles.Position = bgsDisponibles.List.Cast(Of DataRowView).ToList.FindIndex(Function(r) r("id").Equals(resultado.First.id))
                     bgsDisponibles.ResetCurrentItem()
                     Me.lblBuscadorDisp.Visible = False
                 End If
@@ -43,7 +42,7 @@ Partial Public Class FrmConciliacionTarjetas
                     Me.txtBuscarDisp.SelectAll()
                     Me.lblBuscadorDisp.Visible = True
                 Else
-                    bgsALiquidar.Position = Cls.lstCuponesALiquidar.IndexOf(resultado.First)
+                    bgsALiquidar.Position = bgsALiquidar.List.Cast(Of DataRowView).ToList.FindIndex(Function(r) r("id").Equals(resultado.First.id))
                     bgsALiquidar.ResetCurrentItem()
                     Me.lblBuscadorDisp.Visible = False
                 End If

@@ -105,7 +105,7 @@ Public Class FrmCupones
             txtNroLote.Text = .nro_lote
             cbxPosnet.SelectedValue = .posnet_id
             dtpApertura.Value = .fecha_apertura
-            dtpCierre.Value = .fecha_cierre
+            If .fecha_cierre > Date.MinValue Then dtpCierre.Value = .fecha_cierre
 
         End With
 
@@ -210,7 +210,10 @@ Public Class FrmCupones
 
     Private Sub btnCancelarCupon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelarCupon.Click
 
+        ' A coupon being modified was taken out of the list; cancelling puts it back unchanged.
+        If Not gbxPagosTarjeta.Enabled Then bgsPagosTarj.Add(cls.PagoTarjeta)
         LimpiarCupon()
+        CalcularTotal()
 
     End Sub
 

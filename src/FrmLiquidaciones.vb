@@ -53,7 +53,12 @@ Public Class FrmLiquidaciones
 
     Private Sub btnBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscar.Click
         Cls.CargarLiquidaciones(dtpDesde.Value, dtpHasta.Value, cbxTarjeta.SelectedItem, txtNroLiq.Text)
+        ' Mono keeps the old Position when the list is replaced and moves the grid to it, past the end of a shorter list.
+        bgsLiquidaciones.Position = 0
         bgsLiquidaciones.DataSource = Cls.lstTarjetaLiquidacion
+        ' Mono maps the columns, and raises DataBindingComplete, only when the grid's own DataSource is set.
+        dgvLiquidaciones.DataSource = Nothing
+        dgvLiquidaciones.DataSource = bgsLiquidaciones
 
         'habilita o deshabilita el botón de ajustes
         If Cls.Tarjeta.id <> 0 And bgsLiquidaciones.Count > 0 Then
@@ -82,7 +87,8 @@ Public Class FrmLiquidaciones
     Private Sub dgvLiquidaciones_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvLiquidaciones.SelectionChanged
 
         ' Position is -1 when the list is empty or nothing is selected.
-        If bgsLiquidaciones.Position > -1 Then
+        ' Under Mono the grid removes its rows before the BindingSource moves Position into the new list.
+        If bgsLiquidaciones.Position > -1 AndAlso bgsLiquidaciones.Position < bgsLiquidaciones.Count Then
 
             Cls.TarjetaLiquidacion = bgsLiquidaciones.Item(bgsLiquidaciones.Position)
             ' The coupon list is built from the selected settlement's own lines, not from a
@@ -90,7 +96,10 @@ Public Class FrmLiquidaciones
             Cls.lstCuponesDisponibles = Cls.TarjetaLiquidacion.lst_TarjetaLiquidacionLinea.Select(Function(l) l.Pago_tarjeta).ToList
             bgsLineas.DataSource = Cls.CuponesSource(Cls.lstCuponesDisponibles, dgvLineas)
             Cls.ActualizarTotalesGrilla(Cls.lstCuponesDisponibles, dgvLineas)
+            dgvLineas_DataBindingComplete(Nothing, Nothing)
             bgsGastos.DataSource = Cls.getGastosLiquidacion
+            dgvGastos.DataSource = Nothing
+            dgvGastos.DataSource = bgsGastos
 
         Else
 

@@ -16,4 +16,13 @@ Partial Public Class FrmPago
         Return tc.v_valido(Cls.Posnet.localidad_id, fecha)
     End Function
 
+    Private Function EstaAutorizadoEmpresa(c As Convenio) As Boolean
+        Return c.empresa_id = ClsVariablesSesion.Instancia.Empresa.id
+    End Function
+
+    ''' <summary>The financing-plan row of the payment's instalments (Accept keeps the count, not the plan's id).</summary>
+    Private Function mVenc(r As DataGridViewRow) As Boolean
+        Return CType(r.DataBoundItem, planes_financiacion).cuota = Cls.Pago.PagoCtaCte.cuotas
+    End Function
+
 End Class

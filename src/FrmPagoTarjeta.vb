@@ -59,9 +59,9 @@ Public Class FrmPagoTarjeta
 
         If lst_Pago IsNot Nothing Then
 
-            For Each P In lst_Pago
-                If P.PagoTarjeta IsNot Nothing Then
-                    lst_pagosTarj.Add(P.PagoTarjeta)
+            For Each Pag In lst_Pago
+                If Pag.PagoTarjeta IsNot Nothing Then
+                    lst_pagosTarj.Add(Pag.PagoTarjeta)
                 End If
             Next
 

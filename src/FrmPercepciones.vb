@@ -71,7 +71,7 @@ Public Class FrmPercepciones
         With cls.tarjetaPercepcion
             txtNombre.Text = .fx_name
             txtDescripcion.Text = .descripcion
-            cbxTipo.Items.IndexOf(.tipo)
+            cbxTipo.Items.IndexOf(If(.tipo, ""))
             cbxTipo.Text = .tipo
             CargarCuenta()
             cbxCentroCostos.SelectedValue = .centro_costo_id
@@ -218,6 +218,7 @@ Public Class FrmPercepciones
                 Instancia.lst_tarjeta_percepcion = Nothing
                 dgvPercepciones.DataSource = Instancia.lst_tarjeta_percepcion
                 btnCancelar_Click(sender, e)
+                DialogResult = DialogResult.OK
             End If
         End If
     End Sub

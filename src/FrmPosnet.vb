@@ -226,6 +226,7 @@ Public Class FrmPosnet
 
 
     Private Sub btnCancelar_Click(sender As System.Object, e As System.EventArgs) Handles btnCancelar.Click
+        dgvPosnets_SelectionChanged(Nothing, Nothing)
         InhabilitarGuardar()
         txtNro.Text = ""
         txtDescripcion.Text = ""

@@ -18,7 +18,9 @@ Public Class FrmPromocionPercepciones
             percepcion.v_seleccionado = cls.TarjetaPromocion.lst_TarjetaPromocionPercepcion.Find(Function(x) x.tarjeta_percepcion_id = percepcion.id And x.EstadoFila <> "D") IsNot Nothing
         Next
         cls.CargarPercepcionesTarjeta()
-        bgsPercepciones.DataSource = cls.lstTarjetaPercepcion
+        ' The rows shown are the cached concepts that Load ticks and btnAceptar reads, not the
+        ' copies the card's formulas load.
+        bgsPercepciones.DataSource = ClsEnumerados.Instancia.lst_tarjeta_percepcion.FindAll(Function(p) cls.lstTarjetaPercepcion.Exists(Function(x) x.id = p.id))
     End Sub
     Private Sub dgvPercepciones_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvPercepciones.CellClick
         Dim percepcion As tarjeta_percepcion = CType(bgsPercepciones(bgsPercepciones.Position), tarjeta_percepcion)

@@ -501,12 +501,12 @@ Partial Public Class FrmTarjeta
                     .TarjetaCobro.activo = chkPlanActivo.Checked
                     .TarjetaCobro.tipo = cbxTipoCuota.Text
                     ' Closing-date plans store closing and collection days. Other plan types get
-                    ' dia_cierre and pago_dias set to 0, and dia_cobro keeps its previous value.
+                    ' dia_cierre and dia_cobro set to 0.
                     If .TarjetaCobro.tipo.Contains("FECHA CIERRE") Then
                         .TarjetaCobro.dia_cierre = CInt(NUDCierre.Value)
                         .TarjetaCobro.dia_cobro = CInt(NUDCobro.Value)
                     Else
-                        .TarjetaCobro.pago_dias = 0
+                        .TarjetaCobro.dia_cobro = 0
                         .TarjetaCobro.dia_cierre = 0
                     End If
 

@@ -125,7 +125,8 @@ Partial Public Class FrmTarjeta
                     .hasta = CDate("1900-01-01 00:00:00")
                 End If
                 .orden = NUDOrden.Value
-                .formula = txtFormula.Text
+                ' A total is stored as "[@x]" and shown as "[Σx]" (v_formula); the calculation reads the "@" form.
+                .formula = txtFormula.Text.Replace("Σ", "@")
                 Dim vali As Boolean = False
                 ' A deletion comes through here with btnBorrarFormula as sender. It skips
                 ' verification and the test run and goes straight to persisting the row marked
@@ -402,9 +403,9 @@ Partial Public Class FrmTarjeta
     End Sub
 
     Private Sub txtPago_Dias_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtPago_Dias.Validating
-        ' Payment days are required only for a tarjeta that already has an id. They may be empty
-        ' when the cuota type is "FECHA CIERRE".
-        If Cls.Tarjeta.id > 0 Then
+        ' Payment days are required only while a plan of a saved tarjeta is edited. They may be
+        ' empty when the cuota type is "FECHA CIERRE".
+        If Cls.Tarjeta.id > 0 And pnlDatosPlan.Enabled Then
             If txtPago_Dias.Text.Length = 0 And Not cbxTipoCuota.Text = "FECHA CIERRE" Then
                 ErrorProvider1.SetError(txtPago_Dias, "Debe ingresar el número de días para el pago de la cuota")
                 e.Cancel = True

@@ -32,6 +32,9 @@ Partial Public Class FrmTarjeta
                     ' checked, and only if it is valid for the branch's locality or
                     ' chkPlanesValidos is checked. The same filter is repeated in both checkbox
                     ' handlers, so change all three together.
+                    ' Emptied first: Mono's grid moves to the old position before a shorter list
+                    ' corrects it, and throws.
+                    .DataSource = Nothing
                     .DataSource = (From t As tarjeta_cobro In Cls.Tarjeta.lst_TarjetaCobro
                                     Where (t.activo OrElse chkMostrarPlanesInactivos.Checked) AndAlso
                                         (t.get_v_valido(ClsVariablesSesion.Instancia.Sucursal.localidad_id) OrElse chkPlanesValidos.Checked)

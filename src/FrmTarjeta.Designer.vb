@@ -720,7 +720,7 @@ Partial Class FrmTarjeta
         'banco
         '
         Me.banco.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
-        Me.banco.DataPropertyName = "v_banco"
+        Me.banco.DataPropertyName = "v_bancos"
         Me.banco.HeaderText = "Banco"
         Me.banco.Name = "banco"
         Me.banco.ReadOnly = True

@@ -39,7 +39,7 @@ Public Class FrmTarjetaLiquidacionGastoExtra
                     cbxTipoGasto.SelectedValue = .impuesto_id
                     cbxTipoGasto.Enabled = .id <= 0
                     txtImporte.Text = .importe
-                    gbxGasto.Text = "Modificar " & .Gasto_tipo.descripcion
+                    gbxGasto.Text = "Modificar " & .Impuesto.v_nombre
                 Else
                     GastoImpuesto()
                     gbxGasto.Text = "Agregar Gasto Extra"

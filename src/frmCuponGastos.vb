@@ -21,7 +21,7 @@ Public Class FrmCuponGastos
         ' these, and the voucher's own list is rewritten only in btnAceptar_Click.
         cuponOriginal = cupon
         cls.PagoTarjeta = cupon.Clone
-        cls.PagoTarjeta.lst_TarjetaCuponGastos.Clear()
+        cls.PagoTarjeta.lst_TarjetaCuponGastos = New List(Of tarjeta_cupon_gastos)
 
         For Each tarjCuponGasto In cupon.lst_TarjetaCuponGastos
             cls.PagoTarjeta.lst_TarjetaCuponGastos.Add(tarjCuponGasto.Clone)
@@ -173,7 +173,7 @@ Public Class FrmCuponGastos
                 .formula = DirectCast(cbxFormula.SelectedItem, tarjeta_cuenta).formula
                 .importe = txtNuevo.Text
                 .pago_tarjeta_id = cls.PagoTarjeta.id
-                cls.PagoTarjeta.lst_TarjetaCuponGastos.Add(cls.TarjetaCuponGasto.Clone)
+                cls.PagoTarjeta.lst_TarjetaCuponGastos.Add(cls.TarjetaCuponGasto)
                 Me.Height += AgregarGastoAlForm(cls.TarjetaCuponGasto)
                 If chkRecalcular.Checked Then ActualizarImportes(cls.TarjetaCuponGasto)
             End With

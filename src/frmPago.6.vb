@@ -205,9 +205,9 @@ Partial Public Class FrmPago
             Dim formBilletes As Form
             ' The two branches differ only in the fourth argument, which carries .vuelto.
             If .vuelto Then
-                formBilletes = New FrmBilletes(Cls.Pago.Forma_pago.Moneda, .importe, Cls.Pago.v_lst_Billete, True, Nothing, False)
+                formBilletes = New DlgBilletes(Cls.Pago.Forma_pago.Moneda, .importe, Cls.Pago.v_lst_Billete, True, Nothing, False)
             Else
-                formBilletes = New FrmBilletes(Cls.Pago.Forma_pago.Moneda, .importe, Cls.Pago.v_lst_Billete, False, Nothing, False)
+                formBilletes = New DlgBilletes(Cls.Pago.Forma_pago.Moneda, .importe, Cls.Pago.v_lst_Billete, False, Nothing, False)
 
             End If
             If formBilletes.ShowDialog = DialogResult.OK Then
