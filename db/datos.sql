@@ -43,7 +43,7 @@ INSERT IGNORE INTO forma_pago_sucursal (id, forma_pago_id, sucursal_id) VALUES
   (1, 1, 1), (2, 2, 1), (3, 3, 1), (4, 4, 1), (5, 5, 1), (6, 6, 1), (7, 7, 1), (8, 8, 1), (9, 9, 1), (10, 10, 1), (11, 11, 1),
   (12, 1, 2), (13, 2, 2), (14, 4, 2), (15, 5, 2);
 INSERT IGNORE INTO retencion (id, nombre, tipo) VALUES (1, 'RETENCION GANANCIAS', 'SUFRIDA'), (2, 'RETENCION IIBB', 'SUFRIDA');
-INSERT IGNORE INTO convenio (id, entidad_id, nombre, tipo_comprobante) VALUES (1, 10, 'MUTUAL EMPLEADOS', 'VALE');
+INSERT IGNORE INTO convenio (id, empresa_id, entidad_id, nombre, tipo_comprobante) VALUES (1, 1, 10, 'MUTUAL EMPLEADOS', 'VALE');
 INSERT IGNORE INTO cuenta_digital (id, descripcion) VALUES (1, 'MERCADO PAGO'), (2, 'MODO');
 INSERT IGNORE INTO proveedor (id, razon_social) VALUES (1, 'PROVEEDOR DEMO S.R.L.');
 INSERT IGNORE INTO cliente (id, cupo, entidad_id, nombre) VALUES (1, 0, 20, 'CONSUMIDOR FINAL');

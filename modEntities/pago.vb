@@ -18,6 +18,12 @@ Public Class pago
         Return Forma_pago.Moneda.Cotizar(importe)
     End Function
 
+    Public ReadOnly Property vFormaPago As String
+        Get
+            Return Forma_pago.nombre
+        End Get
+    End Property
+
     ''' <summary>Total in pesos with the surcharge (recargo, a percentage) of the plan.</summary>
     Public ReadOnly Property v_total As Decimal
         Get

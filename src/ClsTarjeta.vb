@@ -948,6 +948,11 @@ Public Class ClsTarjeta
         With TarjetaPromocion
             .id = 0
             .EstadoFila = "N"
+            ' The clone gets its own empty lists instead of sharing the copied promotion's.
+            .lst_TarjetaBancoPromocion = Nothing
+            .lst_TarjetaPromocionPlan = Nothing
+            .lst_TarjetaPromocionComercio = Nothing
+            .lst_TarjetaPromocionPercepcion = Nothing
             For Each tb In TarjetaPromocion_Copiada.lst_TarjetaBancoPromocion
                 Dim tarjBanco = Tarjeta.lst_TarjetaBanco.Find(Function(x) x.banco_id = tb.Tarjeta_banco.banco_id)
                 If Not tarjBanco Is Nothing Then

@@ -150,7 +150,7 @@ Public Class LiquidacionTests
         Assert.Equal(String.Format("SubTotal: {0:c}", 1300D), frm.lblSubtotal.Text)
         Assert.Equal(String.Format("Deducciones: {0:c}", 39D), frm.lblDeducciones.Text)
         Assert.Equal(String.Format("Total: {0:c}", 1261D), frm.lblTotal.Text)
-        frm.Close()
+        frm.Dispose()
     End Sub
 
     <Fact>
@@ -230,7 +230,7 @@ Public Class LiquidacionTests
         Esperar()
         Assert.Equal("Modificar INTERESES", titulo)
         Assert.Equal(String.Format("Acreditaciones: {0:c}", 12D), frm.Label8.Text)
-        frm.Close()
+        frm.Dispose()
     End Sub
 
     <Fact>
@@ -278,6 +278,6 @@ Public Class LiquidacionTests
         Dim texto = IO.File.ReadAllText(archivo.FullName)
         Assert.Contains("Tarjeta: " & d.Tarjeta.nombre, texto)
         Assert.Contains("SERVICIO", texto)
-        frm.Close()
+        frm.Dispose()
     End Sub
 End Class

@@ -55,13 +55,10 @@ Public Class LoteTests
                                    f.cbxPosnet.SelectedValue = pos.id
                                End If
                                cargar(f)
-                               IO.File.AppendAllText("/tmp/hd_dbg.txt", "R " & f.lblCant.Text & f.ErrorProvider1.GetError(f.txtNroLote) & f.ErrorProvider1.GetError(f.txtNroCupon) & f.ErrorProvider1.GetError(f.dtpFechaCupon) & f.ErrorProvider1.GetError(f.Controls.Find("txtImporte", True)(0)) & f.dtpApertura.Value & f.dtpCierre.Value & f.dtpFechaCupon.Value & vbLf)
-                               ' Clicked once this answer returns, so the message boxes it shows get answered.
-                               f.BeginInvoke(New Action(Sub()
-                                                            f.btnAceptar.PerformClick()
-                                                            IO.File.AppendAllText("/tmp/hd_dbg.txt", "M " & String.Join("|", Mensajes) & vbLf)
-                                                            If f.Visible Then f.Close()
-                                                        End Sub))
+                               ' Clicked once this answer returns, so the message boxes it shows get answered. The
+                               ' emptied coupon box would otherwise keep the form from closing (see the report).
+                               f.AutoValidate = AutoValidate.Disable
+                               f.BeginInvoke(New Action(AddressOf f.btnAceptar.PerformClick))
                            End Sub)
     End Sub
 
@@ -144,42 +141,24 @@ Public Class LoteTests
     <Fact>
     Public Sub CerrarLote()
         Dim a = CrearTarjeta(3)
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "1 " & String.Join("|", Mensajes) & vbLf)
         Dim l As New lote With {.posnet_id = a.pos.id, .nro_lote = azar.Next(1, 99999), .fecha_apertura = Today.AddHours(9), .usuario_id = 1}
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "2 " & String.Join("|", Mensajes) & vbLf)
         l.Insert(Nothing, Nothing)
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "3 " & String.Join("|", Mensajes) & vbLf)
         Dim dlg = AbrirLotes(a.pos, "Abiertos")
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "4 " & String.Join("|", Mensajes) & vbLf)
         Elegir(dlg.dgvLotes, dlg.dgvLotes.Rows.Cast(Of DataGridViewRow).Single(Function(r) CType(r.DataBoundItem, lote).id = l.id))
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "5 " & String.Join("|", Mensajes) & vbLf)
         ResponderCupones(0, Nothing, Sub(f) Cupon(f, a, 1, 700, 1))
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "6 " & String.Join("|", Mensajes) & vbLf)
         dlg.btnCargarCupones.PerformClick() : Esperar()
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "7 " & String.Join("|", Mensajes) & vbLf)
         Assert.Equal(1, Cupones(l).Count)
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "8 " & String.Join("|", Mensajes) & vbLf)
 
         Elegir(dlg.dgvLotes, dlg.dgvLotes.Rows.Cast(Of DataGridViewRow).Single(Function(r) CType(r.DataBoundItem, lote).id = l.id))
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "10 " & String.Join("|", Mensajes) & vbLf)
         dlg.btnCerrarLote.PerformClick() : Esperar()
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "11 " & String.Join("|", Mensajes) & vbLf)
         Assert.StartsWith("Lote cerrado.", UltimoMensaje())
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "12 " & String.Join("|", Mensajes) & vbLf)
         l = lote.FillById(l.id, Nothing)
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "13 " & String.Join("|", Mensajes) & vbLf)
         Assert.Equal(Today, l.fecha_cierre.Date)
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "14 " & String.Join("|", Mensajes) & vbLf)
         Assert.Equal(ClsVariablesSesion.Instancia.Usuario.entidad_id, l.usuario_id)
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "15 " & String.Join("|", Mensajes) & vbLf)
         Dim pt = Cupones(l).Single()
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "16 " & String.Join("|", Mensajes) & vbLf)
         Assert.Equal(pt.FechadeCobro, pt.vencimiento)
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "17 " & String.Join("|", Mensajes) & vbLf)
         Assert.Equal(pt.FechadeCobro, libro_diario.FillListByProceso(pt.Pago.proceso_id, Nothing).Single(Function(x) x.cuenta_id = 3).vencimiento)
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "18 " & String.Join("|", Mensajes) & vbLf)
         dlg.Close()
-        IO.File.AppendAllText("/tmp/hd_dbg.txt", "19 " & String.Join("|", Mensajes) & vbLf)
     End Sub
 
     ''' <summary>DlgControlCupon as Form1 opens it, with the batch found by its number.</summary>

@@ -14,6 +14,7 @@ Public Module Sesion
     Public ReadOnly Respuestas As New Queue(Of Action(Of Form))
     Private WithEvents reloj As Timer
     Private ReadOnly atendidos As New HashSet(Of Form)
+    Private ReadOnly vistos As New Dictionary(Of Form, Date)
 
     Public Sub Conectar()
         ' Screens an earlier test left open would go on reacting to events during this one.
@@ -62,16 +63,24 @@ Public Module Sesion
 
     Private Sub reloj_Tick(sender As Object, e As EventArgs) Handles reloj.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse Not f.Visible OrElse Not atendidos.Add(f) Then Continue For
+            If Not f.Modal OrElse Not f.Visible OrElse atendidos.Contains(f) Then Continue For
+            If Not vistos.ContainsKey(f) Then vistos(f) = Date.Now
             If f.GetType().Name = "MessageBoxForm" Then
+                atendidos.Add(f)
                 Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Mensajes.Add(If(campo Is Nothing, f.Text, CStr(campo.GetValue(f))))
                 Dim boton = f.Controls.OfType(Of Button).OrderBy(Function(b) If(b.DialogResult = DialogResult.Yes OrElse b.DialogResult = DialogResult.OK, 0, 1)).FirstOrDefault()
                 ' Answered after the tick returns: Mono's timer does not tick inside a tick.
                 f.BeginInvoke(New MethodInvoker(Sub() If boton IsNot Nothing Then boton.PerformClick() Else f.Close()))
             ElseIf Respuestas.Count > 0 Then
+                atendidos.Add(f)
                 Dim respuesta = Respuestas.Dequeue()
                 f.BeginInvoke(New MethodInvoker(Sub() respuesta(f)))
+            ElseIf Date.Now - vistos(f) > TimeSpan.FromSeconds(20) Then
+                ' A dialog no test answers is closed, so the test fails instead of hanging.
+                atendidos.Add(f)
+                Mensajes.Add("Sin respuesta: " & f.Name)
+                f.BeginInvoke(New MethodInvoker(Sub() f.Close()))
             End If
         Next
     End Sub

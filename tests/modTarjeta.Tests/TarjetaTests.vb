@@ -143,7 +143,7 @@ Public Class TarjetaTests
     End Function
 
     Private Sub Elegir(g As DataGridView, condicion As Func(Of Object, Boolean))
-        g.CurrentCell = g.Rows(Fila(g, condicion)).Cells(0)
+        g.CurrentCell = g.Rows(Fila(g, condicion)).Cells(g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
     End Sub
 
     <Fact>
@@ -344,6 +344,7 @@ Public Class TarjetaTests
                               Clic(p.dgvPlanes, p.colPlanSinPercepcion.Index, i)
                               Clic(p.dgvComercios, p.colComCheck.Index, 0)
                               p.btnGuardar.PerformClick()
+                              p.cbxVigentes.SelectedIndex = 0
                               Elegir(p.dgvPromociones, Function(x) CType(x, tarjeta_promocion).nombre = nombre)
                               Respuestas.Enqueue(Sub(d) Combinar(d, "CALZADO"))
                               p.btnAdministrarCombinaciones.PerformClick()
@@ -369,6 +370,7 @@ Public Class TarjetaTests
         Promociones(f, t2, Sub(p)
                                p.btnPegar.PerformClick()
                                p.btnGuardar.PerformClick()
+                               p.cbxVigentes.SelectedIndex = 0
                            End Sub)
         Dim copia = tarjeta_promocion.FillList("nombre = @p0 AND id <> @p1", Nothing, nombre, promo.id).Single()
         Assert.Equal("LUNES,VIERNES", copia.dias)
