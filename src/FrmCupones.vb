@@ -459,4 +459,12 @@ Public Class FrmCupones
 
     End Sub
 
+    Private Sub FrmCupones_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+
+        ' With AutoValidate EnableAllowFocusChange .NET never keeps the form open over an invalid
+        ' box; Mono validates every box on Close, and the emptied coupon boxes would cancel it.
+        e.Cancel = False
+
+    End Sub
+
 End Class
