@@ -86,7 +86,7 @@ Public Class LoteTests
     ''' J6 and J5: coupons of a new batch and then of that batch entered from DlgLotes (a repeated number
     ''' is refused), and a coupon moved to another card with "Modificar Cupon".
     ''' </summary>
-    <Fact(Skip:="Hangs under Mono: FrmCupones opened as a dialog from DlgLotes does not return (issue 7 open)")>
+    <Fact>
     Public Sub CuponesDeNuevoLoteYModificarCupon()
         Dim a = CrearTarjeta(3), b = CrearTarjeta(12)
         Dim nroLote = azar.Next(1, 99999), c = azar.Next(10000, 900000)
@@ -118,22 +118,28 @@ Public Class LoteTests
         ' The grid lists the batch's coupons by date; the one chosen is the one FrmPago gets.
         Assert.Equal(4, dlg.dgvPagosTarj.RowCount)
         Elegir(dlg.dgvPagosTarj, FilaCupon(dlg.dgvPagosTarj, c + 1))
+        ' FrmPago offers the new card's terminals: the coupon goes to that terminal's batch of the same number.
+        Dim lb As New lote With {.posnet_id = b.pos.id, .nro_lote = nroLote, .fecha_apertura = Today}
+        lb.Insert(Nothing, Nothing)
         Respuestas.Enqueue(Sub(x)
                                Dim f = DirectCast(x, FrmPago)
                                f.cbxTarjeta.SelectedValue = b.t.id : Esperar(100)
                                f.cbxPlan.SelectedValue = b.planes(0).id : Esperar(100)
+                               f.txtLote.Text = nroLote.ToString()
                                f.btnAceptar.PerformClick()
+                               If f.Visible Then f.btnCancelar.PerformClick()
                            End Sub)
         dlg.ModificarCuponToolStripMenuItem.PerformClick() : Esperar()
         Assert.Equal("El cupón se ha modificado correctamente.", UltimoMensaje())
-        Assert.Equal(b.planes(0).id, Cupones(l)(1).tarjeta_cobro_id)
+        Dim movido = pago_tarjeta.FillById(pts(1).id, Nothing)
+        Assert.Equal({b.planes(0).id, lb.id}, {movido.tarjeta_cobro_id, movido.lote_id})
         Assert.Equal(12, libro_diario.FillById(debe.id, Nothing).cuenta_id)
         Assert.Single(log.FillList("tabla_nombre = 'pago_tarjeta' AND registro_id = @p0", Nothing, pts(1).id))
         dlg.Close()
     End Sub
 
     ''' <summary>J5: an open batch gets a coupon from DlgLotes and is closed: closing date, user and due dates.</summary>
-    <Fact(Skip:="Hangs under Mono: FrmCupones opened as a dialog from DlgLotes does not return (issue 7 open)")>
+    <Fact>
     Public Sub CerrarLote()
         Dim a = CrearTarjeta(3)
         ' Opened by FrmLote, which hands the batch to its caller (FrmPago) to save.
@@ -197,11 +203,23 @@ Public Class LoteTests
         Elegir(dlg.dgvPagosTarj, dlg.dgvPagosTarj.Rows(dlg.dgvPagosTarj.RowCount - 1))
         dlg.btnIniciar.PerformClick()
         Tildar(dlg, c) : Tildar(dlg, c + 2) : Tildar(dlg, c + 1) : Tildar(dlg, c + 1)
+        ' "Modificar Cupon" hands the chosen coupon to FrmPago; its new plan is saved with the marks.
+        Elegir(dlg.dgvPagosTarj, FilaCupon(dlg.dgvPagosTarj, c + 1))
+        Respuestas.Enqueue(Sub(x)
+                               Dim p = DirectCast(x, FrmPago)
+                               p.cbxPlan.SelectedValue = a.planes(0).id : Esperar(100)
+                               p.cbxPosnet.SelectedValue = a.pos.id : Esperar(100)
+                               p.txtLote.Text = nroLote.ToString()
+                               p.btnAceptar.PerformClick()
+                               If p.Visible Then p.btnCancelar.PerformClick()
+                           End Sub)
+        dlg.ModificarCuponToolStripMenuItem.PerformClick() : Esperar()
         dlg.txtBusCupon.Text = (c + 2).ToString() : Esperar(100)
         Assert.Equal((c + 2).ToString(), dlg.dgvPagosTarj.CurrentRow.Cells("Cupon").Value.ToString())
         dlg.btnGuardar.PerformClick() : Esperar()
         dlg.Close()
         Assert.Equal({True, False, True}, Cupones(l).Select(Function(p) p.v_controlado).ToArray())
+        Assert.Equal(a.planes(0).id, Cupones(l)(1).tarjeta_cobro_id)
 
         dlg = AbrirControl(l)
         Assert.Equal(Color.Green, FilaCupon(dlg.dgvPagosTarj, c + 2).DefaultCellStyle.BackColor)
