@@ -10,7 +10,7 @@ INSERT IGNORE INTO caja (id, nombre, sucursal_id) VALUES (1, 'CAJA 1', 1);
 -- The open cash-box session is the day's (DlgCupones asks for one opened today).
 INSERT INTO caja_operacion (id, caja_id, fecha_apertura, fecha_cierre, usuario_id) VALUES (1, 1, CURDATE() + INTERVAL 8 HOUR, NULL, 1)
   ON DUPLICATE KEY UPDATE fecha_apertura = IF(fecha_cierre IS NULL, CURDATE() + INTERVAL 8 HOUR, fecha_apertura);
-INSERT IGNORE INTO moneda (id, nombre, simbolo, cotizacion, moneda_base_id) VALUES (1, 'PESO', '$', 1, 0), (2, 'DOLAR', 'U$S', 1000, 1);
+INSERT IGNORE INTO moneda (id, nombre, simbolo, cotizacion, moneda_base_id) VALUES (1, 'PESO', '$', 1, 0), (2, 'DOLAR', 'U$S', 1000, 0);
 INSERT IGNORE INTO billete (id, denominacion, nro_serie, moneda_id, sucursal_id) VALUES
   (1, 100, 'A0001', 1, 1), (2, 100, 'A0002', 1, 1), (3, 200, 'B0001', 1, 1), (4, 500, 'C0001', 1, 1), (5, 1000, 'D0001', 1, 1), (6, 100, 'U0001', 2, 1);
 INSERT IGNORE INTO cuenta (id, descripcion, ingreso) VALUES
@@ -19,8 +19,8 @@ INSERT IGNORE INTO cuenta (id, descripcion, ingreso) VALUES
   (9, 'DEUDORES POR VENTAS', 0), (10, 'OTROS INGRESOS', 1), (11, 'RETENCIONES SUFRIDAS', 0), (12, 'VALES A COBRAR', 0),
   (13, 'GIFT CARDS', 0), (14, 'CUENTAS DIGITALES', 0), (15, 'VALORES A DEPOSITAR', 0), (51110023, 'TARJETAS EN CARTERA', 0);
 INSERT IGNORE INTO centro_costo (id, entidad_id, nombre) VALUES (1, 30, 'ADMINISTRACION'), (2, 31, 'VENTAS');
-INSERT IGNORE INTO gasto_tipo (id, centro_costo_id, cuenta_id, descripcion, pertenece) VALUES (1, 1, 4, 'GASTOS BANCARIOS', 'GASTOS TARJETA'), (2, 1, 4, 'SELLADOS', 'GASTOS TARJETA');
-INSERT IGNORE INTO ingreso_tipo (id, centro_costo_id, cuenta_id, descripcion) VALUES (1, 1, 10, 'AJUSTE A FAVOR'), (2, 1, 8, 'INTERESES');
+INSERT IGNORE INTO gasto_tipo (id, centro_costo_id, cuenta_id, descripcion, pertenece) VALUES (1, 30, 4, 'GASTOS BANCARIOS', 'GASTOS TARJETA'), (2, 30, 4, 'SELLADOS', 'GASTOS TARJETA');
+INSERT IGNORE INTO ingreso_tipo (id, centro_costo_id, cuenta_id, descripcion) VALUES (1, 30, 10, 'AJUSTE A FAVOR'), (2, 30, 8, 'INTERESES');
 INSERT IGNORE INTO impuesto (id, cuenta_id, grupo, tipo) VALUES (1, 5, 'IVA', 'CREDITO'), (2, 6, 'IIBB', 'CREDITO');
 INSERT IGNORE INTO servicio (id, aplicable, cuenta_id, descripcion, tipo) VALUES (1, 'CLIENTE', 8, 'FINANCIACION TARJETA', 'INTERES TARJETA'), (2, 'cliente', 10, 'RECARGO', 'RECARGO');
 INSERT IGNORE INTO banco (id, nombre, orden) VALUES (1, 'BANCO NACION', 1), (2, 'BANCO PROVINCIA', 2), (3, 'BANCO GALICIA', 3);

@@ -1,6 +1,7 @@
 #!/bin/bash
 # Installs MariaDB when missing, starts it, creates the database and user that the settings name
 # (src/My Project/Settings.settings) and loads schema.sql, then datos.sql. Safe to run twice.
+# With --empty it drops the database first, so the load starts from an empty one (CI, tests).
 set -e
 cd "$(dirname "$0")"
 DB=${DB:-garsania}; DBUSER=${DBUSER:-antuansis}; DBPASS=${DBPASS:-PASSWORD_PLACEHOLDER}
@@ -13,6 +14,7 @@ if ! $SUDO mariadb -e "SELECT 1" >/dev/null 2>&1; then
   $SUDO service mariadb start >/dev/null
   for i in $(seq 1 30); do $SUDO mariadb -e "SELECT 1" >/dev/null 2>&1 && break; sleep 1; done
 fi
+[ "$1" = --empty ] && $SUDO mariadb -e "DROP DATABASE IF EXISTS \`$DB\`"
 $SUDO mariadb <<SQL
 CREATE DATABASE IF NOT EXISTS \`$DB\` CHARACTER SET utf8mb4;
 CREATE USER IF NOT EXISTS '$DBUSER'@'localhost' IDENTIFIED BY '$DBPASS';

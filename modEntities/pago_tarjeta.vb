@@ -46,9 +46,11 @@ Public Class pago_tarjeta
         adicional = dbCOLUMNS.setAdicional(adicional, nombre, valor)
     End Sub
 
+    ''' <summary>The terminal of the adicional; a coupon without one (FrmCupones) was entered on its batch's terminal.</summary>
     Public ReadOnly Property vAdicPosnetId As Integer
         Get
-            Return Val(dbCOLUMNS.Adicionales(adicional, vNombreAdicPosnetId).FirstOrDefault())
+            Dim posnetId As Integer = Val(dbCOLUMNS.Adicionales(adicional, vNombreAdicPosnetId).FirstOrDefault())
+            Return If(posnetId <> 0, posnetId, Lote_.posnet_id)
         End Get
     End Property
 

@@ -86,6 +86,13 @@ Public Class tarjeta
         End Set
     End Property
 
+    ''' <summary>The description of the card's ledger account (FrmTarjeta's "Cuenta" column).</summary>
+    Public ReadOnly Property cuenta_descripcion As String
+        Get
+            Return Cuenta.descripcion
+        End Get
+    End Property
+
     Public ReadOnly Property v_bancos As String
         Get
             Return String.Join(", ", lst_TarjetaBanco.Where(Function(tb) tb.EstadoFila <> "D").Select(Function(tb) tb.Banco.nombre))

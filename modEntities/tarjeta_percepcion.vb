@@ -32,9 +32,13 @@ Public Class tarjeta_percepcion
     End Property
 
     Private _Centro_costo As centro_costo
+    ''' <summary>centro_costo_id holds the cost centre's entidad_id, as FrmPercepciones stores it.</summary>
     Public ReadOnly Property vCentroCosto As String
         Get
-            Return Cargar(_Centro_costo, centro_costo_id).nombre
+            If _Centro_costo Is Nothing OrElse _Centro_costo.entidad_id <> centro_costo_id Then
+                _Centro_costo = If(centro_costo.FillList("entidad_id = @p0", Nothing, centro_costo_id).FirstOrDefault(), New centro_costo)
+            End If
+            Return _Centro_costo.nombre
         End Get
     End Property
 End Class

@@ -317,10 +317,12 @@ Partial Public Class FrmPago
             ' lists always keep the current Cls.Posnet so an existing selection stays valid.
             Dim agregarPosnet As Boolean = String.Equals("1", modEntities.parametro.GetValor("CONTROL DE CUPONES POR SUCURSAL", "1", """1"" Indica que el control de cupones se realiza en cada sucursal  y 0 en administracion se controla todo", ClsEnumerados.Acceso.CAJA, "CAJA"))
 
+            ' The card's posnets are those linked to its merchant numbers (FrmTarjetaComercio).
+            Dim posnetsTarjeta = ClsEnumerados.Instancia.lst_tarjeta_comercio.Where(Function(tc) tc.tarjeta_id = combo_elegido).SelectMany(Function(tc) tc.lst_TarjetacomercioPosnet).Select(Function(tcp) tcp.posnet_id).ToList
             If modifCupon And Not agregarPosnet Then
-                lstPosnet = modEntities.ClsEnumerados.Instancia.lst_PosnetEmpresa.FindAll(Function(x) x.tarjeta_id = combo_elegido OrElse x.id = Cls.Posnet.id)
+                lstPosnet = modEntities.ClsEnumerados.Instancia.lst_PosnetEmpresa.FindAll(Function(x) posnetsTarjeta.Contains(x.id) OrElse x.id = Cls.Posnet.id)
             Else
-                lstPosnet = modEntities.ClsEnumerados.Instancia.lst_PosnetSucursal.FindAll(Function(x) x.tarjeta_id = combo_elegido OrElse x.id = Cls.Posnet.id)
+                lstPosnet = modEntities.ClsEnumerados.Instancia.lst_PosnetSucursal.FindAll(Function(x) posnetsTarjeta.Contains(x.id) OrElse x.id = Cls.Posnet.id)
             End If
             Dim posVacio As New posnet
             posVacio.descripcion = "(Seleccionar...)"

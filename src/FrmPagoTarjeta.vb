@@ -348,6 +348,8 @@ Public Class FrmPagoTarjeta
         If cbxPosnet.SelectedItem IsNot Nothing Then
 
             Cls.Posnet = cbxPosnet.SelectedItem
+            ' The plans offered are those valid at this posnet's locality.
+            cbxBanco_SelectedValueChanged(sender, e)
             ' This is an exact match on "TARJETA", unlike the Contains checks elsewhere.
             ' Prefactura and coupon-only edits never auto-load or create lotes.
             If cbxFormaPago.Text.ToUpper = "TARJETA" And Not PreFactura And Not modifCupon Then

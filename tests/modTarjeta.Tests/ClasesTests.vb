@@ -27,8 +27,8 @@ Public Class ClasesTests
 
     ''' <summary>A card on account 3 with a plan paid after 10 days.</summary>
     Private Shared Function NuevoPlan() As tarjeta_cobro
-        Dim t = Nuevo(New tarjeta With {.nombre = Unico("VISA"), .cuenta_id = 3, .tipo = "CREDITO", .activo = True})
-        Return Nuevo(New tarjeta_cobro With {.tarjeta_id = t.id, .plan = "1 CUOTA", .cuota = 1, .tipo = "DIAS", .pago_dias = 10, .activo = True})
+        Dim t = Nuevo(New tarjeta With {.nombre = Unico("VISA"), .cuit = "20-12345678-6", .cuenta_id = 3, .tipo = "CREDITO", .activo = True})
+        Return Nuevo(New tarjeta_cobro With {.tarjeta_id = t.id, .plan = "1 CUOTA", .cuota = 1, .tipo = "DIAS", .pago_dias = 10, .activo = True, .desde = Today.AddYears(-1), .hasta = Today.AddYears(50)})
     End Function
 
     ''' <summary>Saves the coupons of a new open batch as FrmCupones does (ClsPago_Tarjeta.PersistirCupones).</summary>

@@ -57,9 +57,9 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub PruebaCalculoCuponDosImportes()
-        Dim t As New tarjeta With {.nombre = Unico("CABAL"), .cuenta_id = 3, .tipo = "CREDITO", .activo = True}
+        Dim t As New tarjeta With {.nombre = Unico("CABAL"), .cuit = "20-12345678-6", .cuenta_id = 3, .tipo = "CREDITO", .activo = True}
         t.Insert(Nothing, Nothing)
-        Dim plan As New tarjeta_cobro With {.tarjeta_id = t.id, .plan = "3 CUOTAS", .cuota = 3, .tipo = "DIAS", .pago_dias = 10, .activo = True}
+        Dim plan As New tarjeta_cobro With {.tarjeta_id = t.id, .plan = "3 CUOTAS", .cuota = 3, .tipo = "DIAS", .pago_dias = 10, .activo = True, .desde = Today.AddYears(-1), .hasta = Today.AddYears(50)}
         plan.Insert(Nothing, Nothing)
         Dim perc As New tarjeta_percepcion With {.descripcion = Unico("ARANCEL"), .fx_name = "[" & Unico("arancel").Replace(" ", "_").ToLower() & "]", .cuenta_id = 4, .tipo = "CUPON"}
         perc.Insert(Nothing, Nothing)

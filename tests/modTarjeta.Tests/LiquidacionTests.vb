@@ -21,17 +21,17 @@ Public Class LiquidacionTests
     End Sub
 
     Private Function NuevosDatos() As Datos
-        Dim d As New Datos With {.Tarjeta = New tarjeta With {.nombre = Unico("CONC"), .activo = True, .cuenta_id = 3, .tipo = "CREDITO"}}
+        Dim d As New Datos With {.Tarjeta = New tarjeta With {.nombre = Unico("CONC"), .cuit = "20-12345678-6", .activo = True, .cuenta_id = 3, .tipo = "CREDITO"}}
         d.Tarjeta.Insert(conn, Nothing)
-        Dim plan As New tarjeta_cobro With {.tarjeta_id = d.Tarjeta.id, .plan = "CONTADO", .cuota = 1, .activo = True, .tipo = "DIAS", .pago_dias = 10, .desde = Today.AddYears(-1)}
+        Dim plan As New tarjeta_cobro With {.tarjeta_id = d.Tarjeta.id, .plan = "CONTADO", .cuota = 1, .activo = True, .tipo = "DIAS", .pago_dias = 10, .desde = Today.AddYears(-1), .hasta = Today.AddYears(50)}
         plan.Insert(conn, Nothing)
         Dim arancel As New tarjeta_percepcion With {.descripcion = Unico("ARANCEL"), .fx_name = "[arancel]", .tipo = "CUPON", .cuenta_id = 4}
         arancel.Insert(conn, Nothing)
-        Dim gastoLiq As New tarjeta_percepcion With {.descripcion = Unico("SERVICIO"), .fx_name = "[servicio]", .tipo = "LIQUIDACION", .cuenta_id = 4, .centro_costo_id = 2}
+        Dim gastoLiq As New tarjeta_percepcion With {.descripcion = Unico("SERVICIO"), .fx_name = "[servicio]", .tipo = "LIQUIDACION", .cuenta_id = 4, .centro_costo_id = 31}
         gastoLiq.Insert(conn, Nothing)
         Call New tarjeta_cuenta With {.tarjeta_cobro_id = plan.id, .tarjeta_percepcion_id = arancel.id, .formula = "[importe_cupon]*0.02", .orden = 1, .desde = Today.AddYears(-1)}.Insert(conn, Nothing)
         Call New tarjeta_cuenta With {.tarjeta_id = d.Tarjeta.id, .tarjeta_percepcion_id = gastoLiq.id, .formula = "[@importe_cupon]*0.01", .orden = 1, .desde = Today.AddYears(-1)}.Insert(conn, Nothing)
-        Dim pos As New posnet With {.descripcion = d.Tarjeta.nombre, .sucursal_id = 1, .localidad_id = 1, .tarjeta_id = d.Tarjeta.id, .nro_posnet = 1}
+        Dim pos As New posnet With {.descripcion = d.Tarjeta.nombre, .sucursal_id = 1, .localidad_id = 1, .nro_posnet = 1}
         pos.Insert(conn, Nothing)
         d.Comercio = New tarjeta_comercio With {.tarjeta_id = d.Tarjeta.id, .nro_comercio = Unico("C"), .banco_sucursal_cuenta_id = 1}
         d.Comercio.Insert(conn, Nothing)

@@ -18,11 +18,11 @@ Public Class LiquidacionesTests
     End Sub
 
     Private Function NuevoComercio() As Comercio
-        Dim c As New Comercio With {.Tarjeta = New tarjeta With {.nombre = Unico("LIQ"), .activo = True, .cuenta_id = 3, .tipo = "CREDITO"}}
+        Dim c As New Comercio With {.Tarjeta = New tarjeta With {.nombre = Unico("LIQ"), .cuit = "20-12345678-6", .activo = True, .cuenta_id = 3, .tipo = "CREDITO"}}
         c.Tarjeta.Insert(conn, Nothing)
-        c.Plan = New tarjeta_cobro With {.tarjeta_id = c.Tarjeta.id, .plan = "CONTADO", .cuota = 1, .activo = True, .tipo = "DIAS", .pago_dias = 10}
+        c.Plan = New tarjeta_cobro With {.tarjeta_id = c.Tarjeta.id, .plan = "CONTADO", .cuota = 1, .activo = True, .tipo = "DIAS", .pago_dias = 10, .desde = Today.AddYears(-1), .hasta = Today.AddYears(50)}
         c.Plan.Insert(conn, Nothing)
-        Dim pos As New posnet With {.descripcion = c.Tarjeta.nombre, .sucursal_id = 1, .localidad_id = 1, .tarjeta_id = c.Tarjeta.id, .nro_posnet = 1}
+        Dim pos As New posnet With {.descripcion = c.Tarjeta.nombre, .sucursal_id = 1, .localidad_id = 1, .nro_posnet = 1}
         pos.Insert(conn, Nothing)
         c.TarjetaComercio = New tarjeta_comercio With {.tarjeta_id = c.Tarjeta.id, .nro_comercio = "C" & c.Tarjeta.id, .banco_sucursal_cuenta_id = 1}
         c.TarjetaComercio.Insert(conn, Nothing)

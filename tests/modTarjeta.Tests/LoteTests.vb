@@ -11,24 +11,23 @@ Public Class LoteTests
         Sesion.Conectar()
     End Sub
 
-    ''' <summary>A card (ledger account cuenta) with two plans, the first costing 2% by formula, and a terminal of branch 1.</summary>
+    ''' <summary>A card (ledger account cuenta) with two plans, the first costing 2% by formula, and a terminal of branch 1 (FrmPosnet) linked to its merchant number.</summary>
     Private Class Datos
         Public t As tarjeta, planes As New List(Of tarjeta_cobro), pos As posnet
     End Class
 
     Private Shared Function CrearTarjeta(cuenta As Integer) As Datos
-        Dim d As New Datos With {.t = New tarjeta With {.nombre = Unico("LOTE"), .activo = True, .tipo = "CREDITO", .cuenta_id = cuenta}}
+        Dim d As New Datos With {.t = New tarjeta With {.nombre = Unico("LOTE"), .cuit = "20-12345678-6", .activo = True, .tipo = "CREDITO", .cuenta_id = cuenta}}
         d.t.Insert(Nothing, Nothing)
         For Each c In {1, 3}
-            Dim plan As New tarjeta_cobro With {.tarjeta_id = d.t.id, .activo = True, .cuota = c, .plan = c & " CUOTAS", .tipo = "DIAS", .pago_dias = 10 * c, .desde = Today.AddYears(-1)}
+            Dim plan As New tarjeta_cobro With {.tarjeta_id = d.t.id, .activo = True, .cuota = c, .plan = c & " CUOTAS", .tipo = "DIAS", .pago_dias = 10 * c, .desde = Today.AddYears(-1), .hasta = Today.AddYears(50)}
             plan.Insert(Nothing, Nothing)
             d.planes.Add(plan)
         Next
         Dim perc As New tarjeta_percepcion With {.descripcion = Unico("COMISION"), .fx_name = "[com" & d.t.id & "]", .tipo = "TARJETA", .cuenta_id = 4}
         perc.Insert(Nothing, Nothing)
         Call New tarjeta_cuenta With {.tarjeta_cobro_id = d.planes(0).id, .tarjeta_id = d.t.id, .tarjeta_percepcion_id = perc.id, .formula = "[importe_cupon] * 0.02", .orden = 1, .desde = Today.AddYears(-1)}.Insert(Nothing, Nothing)
-        d.pos = New posnet With {.sucursal_id = 1, .localidad_id = 1, .tarjeta_id = d.t.id, .nro_posnet = azar.Next(1, 99999), .descripcion = Unico("POS")}
-        d.pos.Insert(Nothing, Nothing)
+        d.pos = PosnetTests.CrearPosnet(1)
         Dim com As New tarjeta_comercio With {.tarjeta_id = d.t.id, .nro_comercio = Unico("C"), .banco_sucursal_cuenta_id = 1}
         com.Insert(Nothing, Nothing)
         Call New tarjeta_comercio_posnet With {.tarjeta_comercio_id = com.id, .posnet_id = d.pos.id}.Insert(Nothing, Nothing)
@@ -118,18 +117,23 @@ Public Class LoteTests
         ' The grid lists the batch's coupons by date; the one chosen is the one FrmPago gets.
         Assert.Equal(4, dlg.dgvPagosTarj.RowCount)
         Elegir(dlg.dgvPagosTarj, FilaCupon(dlg.dgvPagosTarj, c + 1))
-        ' FrmPago offers the new card's terminals: the coupon goes to that terminal's batch of the same number.
+        ' FrmPago shows the coupon's terminal (its batch's) and offers the new card's terminals: the
+        ' coupon goes to that terminal's batch of the same number.
         Dim lb As New lote With {.posnet_id = b.pos.id, .nro_lote = nroLote, .fecha_apertura = Today}
         lb.Insert(Nothing, Nothing)
+        Dim posnetMostrado As Object = Nothing
         Respuestas.Enqueue(Sub(x)
                                Dim f = DirectCast(x, FrmPago)
+                               posnetMostrado = f.cbxPosnet.SelectedValue
                                f.cbxTarjeta.SelectedValue = b.t.id : Esperar(100)
                                f.cbxPlan.SelectedValue = b.planes(0).id : Esperar(100)
+                               f.cbxPosnet.SelectedValue = b.pos.id : Esperar(100)
                                f.txtLote.Text = nroLote.ToString()
                                f.btnAceptar.PerformClick()
                                If f.Visible Then f.btnCancelar.PerformClick()
                            End Sub)
         dlg.ModificarCuponToolStripMenuItem.PerformClick() : Esperar()
+        Assert.Equal(a.pos.id, posnetMostrado)
         Assert.Equal("El cupón se ha modificado correctamente.", UltimoMensaje())
         Dim movido = pago_tarjeta.FillById(pts(1).id, Nothing)
         Assert.Equal({b.planes(0).id, lb.id}, {movido.tarjeta_cobro_id, movido.lote_id})

@@ -17,11 +17,11 @@ Public Class PagoTests
 
     Private Shared Function CrearTarjeta() As DatosTarjeta
         Dim d As New DatosTarjeta
-        d.t = New tarjeta With {.nombre = Unico("VISA"), .activo = True, .tipo = "CREDITO"}
+        d.t = New tarjeta With {.nombre = Unico("VISA"), .cuit = "20-12345678-6", .activo = True, .tipo = "CREDITO"}
         d.t.Insert(Nothing, Nothing)
-        d.plan = New tarjeta_cobro With {.tarjeta_id = d.t.id, .activo = True, .cuota = 3, .plan = "3 CUOTAS", .recargo = 10, .desde = Today.AddYears(-1)}
+        d.plan = New tarjeta_cobro With {.tarjeta_id = d.t.id, .activo = True, .cuota = 3, .plan = "3 CUOTAS", .recargo = 10, .desde = Today.AddYears(-1), .hasta = Today.AddYears(50)}
         d.plan.Insert(Nothing, Nothing)
-        d.pos = New posnet With {.sucursal_id = 1, .localidad_id = 1, .tarjeta_id = d.t.id, .nro_posnet = azar.Next(1, 99999), .descripcion = Unico("POS")}
+        d.pos = New posnet With {.sucursal_id = 1, .localidad_id = 1, .nro_posnet = azar.Next(1, 99999), .descripcion = Unico("POS")}
         d.pos.Insert(Nothing, Nothing)
         d.tb = New tarjeta_banco With {.tarjeta_id = d.t.id, .banco_id = 2}
         d.tb.Insert(Nothing, Nothing)
@@ -225,6 +225,11 @@ Public Class PagoTests
         Esperar()
         Dim p = Aceptar(f, f.btnAceptar)
         Assert.Equal({6}, p.v_lst_Billete.Select(Function(b) b.id).ToArray())
+
+        ' From pesos to dollars the amount is converted at the dollar's rate (1000).
+        f = Abrir(1, 500)
+        f.cbxFormaPago.SelectedValue = 11 : Esperar(100)
+        Assert.Equal(0.5D, CDec(Importe(f).Text))
     End Sub
 
     <Fact>
@@ -259,6 +264,10 @@ Public Class PagoTests
     <Fact>
     Public Sub PagoConFrmPagoTarjeta()
         Dim d = CrearTarjeta()
+        ' The plan and the terminal are of another locality than the other terminals.
+        d.pos.localidad_id = 4 : d.pos.Update(Nothing, Nothing)
+        d.plan.localidad_id = 4 : d.plan.Update(Nothing, Nothing)
+        ClsEnumerados.Instancia = Nothing
         Dim nroLote = azar.Next(1, 99999)
         Dim otro As New pago
         Dim p As New pago
@@ -268,9 +277,11 @@ Public Class PagoTests
         ' The caller's payment is left as it was given.
         Assert.Same(llamado, p)
         f.Show() : Esperar()
-        f.cbxPosnet.SelectedValue = d.pos.id : Esperar(100)
-        f.cbxFormaPago.SelectedValue = 2 : Esperar()
         f.cbxTarjeta.SelectedValue = d.t.id : Esperar(100)
+        f.cbxPosnet.SelectedValue = d.pos.id : Esperar(100)
+        ' With no bank, the plans offered are those valid at the terminal's locality.
+        Assert.Equal({d.plan.id}, CType(f.cbxPlan.DataSource, List(Of tarjeta_cobro)).Select(Function(x) x.id).ToArray())
+        f.cbxFormaPago.SelectedValue = 2 : Esperar()
         f.cbxBanco.SelectedValue = d.tb.id : Esperar(100)
         f.cbxPlan.SelectedValue = d.plan.id : Esperar(100)
         f.NUDCuotas.Value = 2

@@ -11,7 +11,7 @@ Public Class PosnetTests
     End Sub
 
     ''' <summary>Makes a terminal through FrmPosnet in the locality given, with a unique description.</summary>
-    Private Function CrearPosnet(localidadId As Integer) As posnet
+    Friend Shared Function CrearPosnet(localidadId As Integer) As posnet
         Dim loc = localidad.FillById(localidadId, Nothing)
         Dim desc = Unico("POS")
         Using f As New FrmPosnet
@@ -123,9 +123,9 @@ Public Class PosnetTests
 
     ''' <summary>Coupons on a day of their own (so that the date range finds only them), on a new batch of the terminal.</summary>
     Private Function CrearCupones(p As posnet, dia As Date, ParamArray controlados() As Boolean) As List(Of pago_tarjeta)
-        Dim t As New tarjeta With {.nombre = Unico("TARJ"), .activo = True}
+        Dim t As New tarjeta With {.nombre = Unico("TARJ"), .cuit = "20-12345678-6", .activo = True}
         t.Insert(Nothing, Nothing)
-        Dim tc As New tarjeta_cobro With {.tarjeta_id = t.id, .plan = "1 PAGO", .cuota = 1, .activo = True}
+        Dim tc As New tarjeta_cobro With {.tarjeta_id = t.id, .plan = "1 PAGO", .cuota = 1, .activo = True, .desde = Today.AddYears(-1), .hasta = Today.AddYears(50)}
         tc.Insert(Nothing, Nothing)
         Dim l As New lote With {.nro_lote = 1, .posnet_id = p.id, .fecha_apertura = dia}
         l.Insert(Nothing, Nothing)

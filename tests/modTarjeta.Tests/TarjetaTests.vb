@@ -71,6 +71,7 @@ Public Class TarjetaTests
         Esperar()
         Assert.Equal(1, f.dgvTarjeta.RowCount)
         Assert.Equal(t.v_bancos, f.dgvTarjeta.Rows(0).Cells("banco").FormattedValue)
+        Assert.Equal("TARJETAS A COBRAR", f.dgvTarjeta.Rows(0).Cells("cuenta").FormattedValue)
 
         ' Modify: rename and drop one bank; the dropped link keeps its row with a baja date.
         f.btnModificarTarjeta.PerformClick()
@@ -272,6 +273,7 @@ Public Class TarjetaTests
         Assert.Equal("CUPON", p.tipo)
         Assert.Equal(3, p.cuenta_id)
         Assert.Equal(ClsEnumerados.Instancia.lstCentroCostos.OrderBy(Function(c) c.nombre)(1).entidad_id, p.centro_costo_id)
+        Assert.Equal(ClsEnumerados.Instancia.lstCentroCostos.OrderBy(Function(c) c.nombre)(1).nombre, f.dgvPercepciones.Rows(Fila(f.dgvPercepciones, Function(x) CType(x, tarjeta_percepcion).id = p.id)).Cells(f.colCentroCosto.Index).Value)
 
         ' Modify: the new type is saved on the same row.
         f.dgvPercepciones.CurrentCell = f.dgvPercepciones.Rows(Fila(f.dgvPercepciones, Function(x) CType(x, tarjeta_percepcion).id = p.id)).Cells(0)
