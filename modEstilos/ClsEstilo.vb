@@ -26,6 +26,14 @@ Public Class ClsEstilo
     Private Shared Sub AplicarControles(padre As Control)
         For Each ctrl As Control In padre.Controls
             If TypeOf ctrl Is DataGridView Then AplicarGrilla(DirectCast(ctrl, DataGridView))
+            ' Mono sizes a toolbar text box to its text, so an empty one gets no width: the designer
+            ' width, which Size gives back once AutoSize is off, becomes its minimum.
+            If TypeOf ctrl Is ToolStrip Then
+                For Each txt In DirectCast(ctrl, ToolStrip).Items.OfType(Of ToolStripTextBox)()
+                    txt.AutoSize = False
+                    txt.Control.MinimumSize = New Size(txt.Width, 0)
+                Next
+            End If
             AplicarControles(ctrl)
         Next
     End Sub
@@ -39,6 +47,24 @@ Public Class ClsEstilo
             estilo.SelectionBackColor = Linea
             estilo.SelectionForeColor = Color.White
         Next
+        AddHandler dgv.DataSourceChanged, AddressOf EsperarLista
+    End Sub
+
+    ''' <summary>
+    ''' Mono maps a grid's columns to the data only when the grid's DataSource is set, so a grid bound
+    ''' to a BindingSource that has no list yet shows empty cells: it is bound again when the list comes.
+    ''' </summary>
+    Private Shared Sub EsperarLista(sender As Object, e As EventArgs)
+        Dim dgv As DataGridView = sender
+        Dim bs = TryCast(dgv.DataSource, BindingSource)
+        If bs Is Nothing OrElse bs.DataSource IsNot Nothing Then Return
+        Dim reenlazar As EventHandler = Nothing
+        reenlazar = Sub()
+                        RemoveHandler bs.DataSourceChanged, reenlazar
+                        dgv.DataSource = Nothing
+                        dgv.DataSource = bs
+                    End Sub
+        AddHandler bs.DataSourceChanged, reenlazar
     End Sub
 
     ''' <summary>Sets the property of ctrl to the named theme color; an unknown name leaves it as it was.</summary>

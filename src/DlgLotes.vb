@@ -191,6 +191,8 @@ resto:
     End Sub
 
     Private Sub dgvLotes_SelectionChanged(sender As Object, e As EventArgs) Handles dgvLotes.SelectionChanged
+        ' Mono raises SelectionChanged while the closing form disposes its grids.
+        If Disposing Then Exit Sub
         If dgvLotes.CurrentRow IsNot Nothing Then
             Cls.Lote = dgvLotes.CurrentRow.DataBoundItem
             ' Vouchers are sorted by date (as CuponesSource sorts the grid), card name and voucher

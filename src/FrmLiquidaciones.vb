@@ -85,6 +85,8 @@ Public Class FrmLiquidaciones
     End Sub
 
     Private Sub dgvLiquidaciones_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvLiquidaciones.SelectionChanged
+        ' Mono raises SelectionChanged while the closing form disposes its grids.
+        If Disposing Then Exit Sub
 
         ' Position is -1 when the list is empty or nothing is selected.
         ' Under Mono the grid removes its rows before the BindingSource moves Position into the new list.

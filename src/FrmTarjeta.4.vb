@@ -113,6 +113,8 @@ Partial Public Class FrmTarjeta
                 ' plan change.
                 If calculoPor = "C" Then
                     With bgsTarjetaCuenta
+                        ' Emptied first, as the plans above.
+                        .DataSource = Nothing
                         .DataSource = (From tc As tarjeta_cuenta In Cls.TarjetaCobro.lst_TarjetaCuenta
                             Where tc.get_v_valido(ClsVariablesSesion.Instancia.Sucursal.localidad_id) OrElse
                             chkFormulasValidas.Checked
@@ -129,6 +131,8 @@ Partial Public Class FrmTarjeta
             If calculoPor = "L" Then
 
                 With bgsTarjetaCuenta
+                    ' Emptied first, as the plans above.
+                    .DataSource = Nothing
                     .DataSource = (From tc As tarjeta_cuenta In Cls.Tarjeta.lst_TarjetaCuenta
                              Where tc.get_v_valido(ClsVariablesSesion.Instancia.Sucursal.localidad_id) OrElse
                              chkFormulasValidas.Checked

@@ -150,6 +150,7 @@ Public Class LiquidacionTests
         Assert.Equal(String.Format("SubTotal: {0:c}", 1300D), frm.lblSubtotal.Text)
         Assert.Equal(String.Format("Deducciones: {0:c}", 39D), frm.lblDeducciones.Text)
         Assert.Equal(String.Format("Total: {0:c}", 1261D), frm.lblTotal.Text)
+        Assert.Equal(1300D, CDec(frm.dgvResumenLote.Rows(0).Cells(frm.colImporteResumen.Index).Value))
         frm.Dispose()
     End Sub
 

@@ -205,6 +205,10 @@ Public Class LiquidacionesTests
     Public Sub J25_ModificaNumeroYFechaDePago()
         Dim c = NuevoComercio()
         Dim liq = Liquidar(c, "DEPOSITO", True)
+        ' A cost on the coupon gives the coupons grid a column of its own.
+        Dim perc As New tarjeta_percepcion With {.descripcion = Unico("SELLOS"), .fx_name = "[sellos]", .tipo = "CUPON", .cuenta_id = 4}
+        perc.Insert(conn, Nothing)
+        Call New tarjeta_cupon_gastos With {.pago_tarjeta_id = liq.lst_TarjetaLiquidacionLinea.Single().pago_tarjeta_id, .tarjeta_percepcion_id = perc.id, .importe = 5}.Insert(conn, Nothing)
         Dim frm = Abrir(c.Tarjeta.id)
         Fila(frm, liq)
         Dim nuevo = Unico("L")
@@ -235,6 +239,7 @@ Public Class LiquidacionesTests
         Assert.Equal(pago, libro_diario.FillListByProceso(cupon.Pago.proceso_id, conn).Single().vencimiento.Date)
         Assert.Equal("LTarj " & nuevo, proceso.FillById(liq.proceso_id, conn).comprobante)
         frm.Close()
+        Assert.True(frm.IsDisposed)
     End Sub
 
     <Fact>

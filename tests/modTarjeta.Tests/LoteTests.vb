@@ -136,6 +136,7 @@ Public Class LoteTests
         Assert.Equal(12, libro_diario.FillById(debe.id, Nothing).cuenta_id)
         Assert.Single(log.FillList("tabla_nombre = 'pago_tarjeta' AND registro_id = @p0", Nothing, pts(1).id))
         dlg.Close()
+        Assert.True(dlg.IsDisposed)
     End Sub
 
     ''' <summary>J5: an open batch gets a coupon from DlgLotes and is closed: closing date, user and due dates.</summary>
@@ -224,6 +225,7 @@ Public Class LoteTests
         dlg = AbrirControl(l)
         Assert.Equal(Color.Green, FilaCupon(dlg.dgvPagosTarj, c + 2).DefaultCellStyle.BackColor)
         Assert.Equal(Color.Firebrick, FilaCupon(dlg.dgvPagosTarj, c + 1).DefaultCellStyle.BackColor)
+        Assert.Equal({50, 50, 100}, {dlg.txtBusLote.Bounds.Width, dlg.txtBusCupon.Bounds.Width, dlg.txtBuscarCupon.Bounds.Width})
         dlg.Close()
     End Sub
 
@@ -241,6 +243,7 @@ Public Class LoteTests
         f.btnModificarCupon.PerformClick()
         f.btnCancelarCupon.PerformClick()
         Assert.Equal(1, f.dgvPagosTarj.RowCount)
+        Assert.Equal(1, CInt(f.dgvPagosTarj.Rows(0).Cells(f.Cupon.Index).Value))
         f.Close()
 
         Dim perc As New tarjeta_percepcion With {.descripcion = Unico("SELLADO"), .fx_name = Unico("[sel").Replace(" ", "") & "]", .tipo = "CUPON", .cuenta_id = 4}

@@ -49,6 +49,7 @@ Public Class PosnetTests
         Assert.Equal(1, a.sucursal_id)
         Using f As New FrmPosnet
             f.Show() : Esperar()
+            Assert.Equal(200, f.txtDescripcionBuscar.Bounds.Width)
             Seleccionar(f.dgvPosnets, a.id)
             f.btnModificar.PerformClick()
             f.txtDescripcion.Text = a.descripcion & " MOD"
@@ -232,6 +233,7 @@ Public Class PosnetTests
     Public Sub SeleccionarBilletes()
         Dim serie As String = Nothing
         Dim f = AbrirBilletes(serie)
+        Assert.Equal(200, f.txtNSerie.Bounds.Width)
         Assert.Equal(3, f.dgvBilletes.Rows.Count)
         f.dgvBilletes.ClearSelection()
         For Each r As DataGridViewRow In f.dgvBilletes.Rows
@@ -258,6 +260,7 @@ Public Class PosnetTests
         ' After filtering, the selected note is the one on the grid.
         f.txtNSerie.Text = serie & "500" : Esperar()
         Assert.Equal(1, f.dgvBilletes.Rows.Count)
+        Assert.Equal(500D, CDec(f.dgvBilletes.Rows(0).Cells(f.Denominación.Index).Value))
         Assert.Equal(500D, f.billeteseleccionado().denominacion)
         f.btnCancelar.PerformClick() : Esperar()
         Assert.Equal(DialogResult.Cancel, f.DialogResult)

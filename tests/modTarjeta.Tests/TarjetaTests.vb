@@ -55,6 +55,7 @@ Public Class TarjetaTests
     Public Sub J10_J11_CrearBuscarYModificarTarjetaConBancos()
         Conectar()
         Dim f = AbrirTarjeta()
+        Assert.Equal(174, f.txtBuscar.Bounds.Width)
         Dim padre = CrearTarjeta(f, Unico("PADRE"), 0, "BANCO NACION")
         Dim nombre = Unico("VISA")
         Dim t = CrearTarjeta(f, nombre, padre.id, "BANCO NACION", "BANCO GALICIA")
@@ -149,7 +150,7 @@ Public Class TarjetaTests
     <Fact>
     Public Sub J14_J15_J16_J17_PlanesFormulasRestriccionYPruebas()
         Conectar()
-        Dim com = Percepcion("CUPON"), iva = Percepcion("CUPON"), liq = Percepcion("LIQUIDACION")
+        Dim com = Percepcion("CUPON"), iva = Percepcion("CUPON"), liq = Percepcion("LIQUIDACION"), liq2 = Percepcion("LIQUIDACION")
         ClsEnumerados.Instancia.lst_tarjeta_percepcion = Nothing
         Dim f = AbrirTarjeta()
         Dim t = CrearTarjeta(f, Unico("CABAL"), 0, "BANCO NACION")
@@ -197,6 +198,11 @@ Public Class TarjetaTests
         Assert.True(UltimoMensaje().Contains(com.descripcion & " se calculo un importe de 20"), UltimoMensaje())
         Assert.True(UltimoMensaje().Contains(iva.descripcion & " se calculo un importe de 4"), UltimoMensaje())
 
+        ' The formula on the last row is deleted.
+        Elegir(f.dgvTarjetaCuenta, Function(x) CType(x, tarjeta_cuenta).id = formulas(1).id)
+        f.btnBorrarFormula.PerformClick()
+        Assert.Equal({formulas(0).id}, tarjeta_cuenta.FillList("tarjeta_cobro_id = @p0", Nothing, plan1.id).Select(Function(x) x.id))
+
         ' A settlement formula of the card, then the card's test.
         Enlace(f.lklFormulasLiquidacion)
         NuevaFormula(f, liq, 1, 0, "*1/100")
@@ -206,6 +212,10 @@ Public Class TarjetaTests
         Esperar()
         Assert.StartsWith("La liquidación es por un total de 1000", UltimoMensaje())
         Assert.Contains(liq.descripcion & " se calculo un importe de 10" & vbNewLine, UltimoMensaje())
+        NuevaFormula(f, liq2, 2, 0, "*1/100")
+        Elegir(f.dgvTarjetaCuenta, Function(x) CType(x, tarjeta_cuenta).tarjeta_percepcion_id = liq2.id)
+        f.btnBorrarFormula.PerformClick()
+        Assert.Single(tarjeta_cuenta.FillList("tarjeta_id = @p0", Nothing, t.id))
 
         ' J14: a plan with formulas is deactivated instead of deleted.
         Enlace(f.lklFormulasCupon)
@@ -228,7 +238,7 @@ Public Class TarjetaTests
         Dim t = CrearTarjeta(f, Unico("MASTER"), 0, "BANCO NACION")
         f.txtBuscar.Text = t.nombre
         Esperar()
-        Dim nro = Unico("C").Substring(2)
+        Dim nro = Unico("C").Substring(2), visto As Object = Nothing
         Respuestas.Enqueue(Sub(d)
                                Dim c = DirectCast(d, FrmTarjetaComercio)
                                c.btnNuevo.PerformClick()
@@ -238,12 +248,14 @@ Public Class TarjetaTests
                                    Clic(c.dgvPosnets, c.colPosnetCheck.Index, Fila(c.dgvPosnets, Function(p) CType(p, posnet).id = id))
                                Next
                                c.btnGuardar.PerformClick()
+                               visto = c.dgvComercios.Rows(0).Cells(c.colNroComercio.Index).Value
                                c.Close()
                            End Sub)
         f.btnModificarTarjeta.PerformClick()
         f.btnBuscarComercios.PerformClick()
         Assert.Equal("Los datos se han guardado con éxito.", UltimoMensaje())
         Assert.Equal(nro, f.lblNrosComercio.Text)
+        Assert.Equal(nro, visto)
         Dim tc = tarjeta_comercio.FillList("tarjeta_id = @p0", Nothing, t.id).Single()
         Assert.Equal(3, tc.banco_sucursal_cuenta_id)
         Assert.Equal(posnets, tc.lst_TarjetacomercioPosnet.Select(Function(x) x.posnet_id).OrderBy(Function(x) x))
@@ -324,7 +336,7 @@ Public Class TarjetaTests
         Esperar()
         Dim plan = NuevoPlan(f, 3, Unico("3 CUOTAS"))
         NuevaFormula(f, iva, 1, 0, "*2/100")
-        Dim nombre = Unico("PROMO")
+        Dim nombre = Unico("PROMO"), concepto As Object = Nothing
         Promociones(f, t, Sub(p)
                               p.btnNuevo.PerformClick()
                               p.txtNombre.Text = nombre
@@ -335,6 +347,7 @@ Public Class TarjetaTests
                               Respuestas.Enqueue(Sub(d)
                                                      Dim g = DirectCast(d, FrmPromocionPercepciones)
                                                      Clic(g.dgvPercepciones, 0, Fila(g.dgvPercepciones, Function(x) CType(x, tarjeta_percepcion).id = iva.id))
+                                                     concepto = g.dgvPercepciones.CurrentRow.Cells(g.colNombre.Index).Value
                                                      g.btnAceptar.PerformClick()
                                                  End Sub)
                               p.btnBuscarPercepciones.PerformClick()
@@ -351,6 +364,7 @@ Public Class TarjetaTests
                               p.btnCopiar.PerformClick()
                           End Sub)
         Assert.Contains("Los datos se han guardado con éxito.", Mensajes)
+        Assert.Equal(iva.descripcion, concepto)
         Dim promo = tarjeta_promocion.FillList("nombre = @p0", Nothing, nombre).Single()
         Assert.Equal("LUNES,VIERNES", promo.dias)
         Assert.Equal(15D, promo.v_porcentaje_total)
@@ -385,6 +399,7 @@ Public Class TarjetaTests
         Dim f As New FrmPlanesFinanciacion()
         f.Show()
         Esperar()
+        Assert.Equal(200, f.txtDescripcionBuscar.Bounds.Width)
         Dim cuota = New Random().Next(100, 250)
         f.btnNuevo.PerformClick()
         f.NUDCuotas.Value = cuota
