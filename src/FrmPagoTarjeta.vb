@@ -347,6 +347,8 @@ Public Class FrmPagoTarjeta
     Private Sub seleccionarPosnet(sender As Object, e As EventArgs) Handles cbxPosnet.SelectedValueChanged
         If cbxPosnet.SelectedItem IsNot Nothing Then
 
+            ' The open batches offered are those of the posnet chosen.
+            If cbxPosnet.SelectedValue <> Cls.Posnet.id Then Cls.lstLotes = CType(cbxPosnet.SelectedItem, posnet).LotesAbierto
             Cls.Posnet = cbxPosnet.SelectedItem
             ' The plans offered are those valid at this posnet's locality.
             cbxBanco_SelectedValueChanged(sender, e)

@@ -60,6 +60,7 @@ Public Class ClasesTests
         cls.Tarjeta = Nothing
         cls.Tarjeta.EstadoFila = "N"
         cls.Tarjeta.nombre = Unico("MASTER")
+        cls.Tarjeta.cuit = "20-12345678-6"
         cls.Tarjeta.tipo = "CREDITO"
         cls.Tarjeta.activo = True
         cls.Tarjeta.lst_TarjetaBanco.Add(New tarjeta_banco With {.banco_id = 1})

@@ -29,8 +29,8 @@ Public Class LiquidacionTests
         arancel.Insert(conn, Nothing)
         Dim gastoLiq As New tarjeta_percepcion With {.descripcion = Unico("SERVICIO"), .fx_name = "[servicio]", .tipo = "LIQUIDACION", .cuenta_id = 4, .centro_costo_id = 31}
         gastoLiq.Insert(conn, Nothing)
-        Call New tarjeta_cuenta With {.tarjeta_cobro_id = plan.id, .tarjeta_percepcion_id = arancel.id, .formula = "[importe_cupon]*0.02", .orden = 1, .desde = Today.AddYears(-1)}.Insert(conn, Nothing)
-        Call New tarjeta_cuenta With {.tarjeta_id = d.Tarjeta.id, .tarjeta_percepcion_id = gastoLiq.id, .formula = "[@importe_cupon]*0.01", .orden = 1, .desde = Today.AddYears(-1)}.Insert(conn, Nothing)
+        Call New tarjeta_cuenta With {.tarjeta_cobro_id = plan.id, .tarjeta_percepcion_id = arancel.id, .formula = "[importe_cupon]*0.02", .orden = 1, .desde = Today.AddYears(-1), .hasta = #1/1/1900#}.Insert(conn, Nothing)
+        Call New tarjeta_cuenta With {.tarjeta_id = d.Tarjeta.id, .tarjeta_percepcion_id = gastoLiq.id, .formula = "[@importe_cupon]*0.01", .orden = 1, .desde = Today.AddYears(-1), .hasta = #1/1/1900#}.Insert(conn, Nothing)
         Dim pos As New posnet With {.descripcion = d.Tarjeta.nombre, .sucursal_id = 1, .localidad_id = 1, .nro_posnet = 1}
         pos.Insert(conn, Nothing)
         d.Comercio = New tarjeta_comercio With {.tarjeta_id = d.Tarjeta.id, .nro_comercio = Unico("C"), .banco_sucursal_cuenta_id = 1}

@@ -26,7 +26,7 @@ Public Class LoteTests
         Next
         Dim perc As New tarjeta_percepcion With {.descripcion = Unico("COMISION"), .fx_name = "[com" & d.t.id & "]", .tipo = "TARJETA", .cuenta_id = 4}
         perc.Insert(Nothing, Nothing)
-        Call New tarjeta_cuenta With {.tarjeta_cobro_id = d.planes(0).id, .tarjeta_id = d.t.id, .tarjeta_percepcion_id = perc.id, .formula = "[importe_cupon] * 0.02", .orden = 1, .desde = Today.AddYears(-1)}.Insert(Nothing, Nothing)
+        Call New tarjeta_cuenta With {.tarjeta_cobro_id = d.planes(0).id, .tarjeta_id = d.t.id, .tarjeta_percepcion_id = perc.id, .formula = "[importe_cupon] * 0.02", .orden = 1, .desde = Today.AddYears(-1), .hasta = #1/1/1900#}.Insert(Nothing, Nothing)
         d.pos = PosnetTests.CrearPosnet(1)
         Dim com As New tarjeta_comercio With {.tarjeta_id = d.t.id, .nro_comercio = Unico("C"), .banco_sucursal_cuenta_id = 1}
         com.Insert(Nothing, Nothing)

@@ -267,10 +267,14 @@ Public Class PagoTests
         ' The plan and the terminal are of another locality than the other terminals.
         d.pos.localidad_id = 4 : d.pos.Update(Nothing, Nothing)
         d.plan.localidad_id = 4 : d.plan.Update(Nothing, Nothing)
-        ClsEnumerados.Instancia = Nothing
         Dim nroLote = azar.Next(1, 99999)
         Dim otro As New pago
         Dim p As New pago
+        ' The payment comes in an open batch of another terminal, which the screen shows first.
+        Dim previo As New lote With {.posnet_id = PosnetTests.CrearPosnet(1).id, .nro_lote = nroLote + 1, .fecha_apertura = Now}
+        previo.Insert(Nothing, Nothing)
+        p.PagoTarjeta.Lote_ = previo
+        ClsEnumerados.Instancia = Nothing
         Dim llamado = p
         ResponderLote(nroLote)
         Dim f As New FrmPagoTarjeta(ClsVariablesSesion.Instancia, p, False, 2000, New List(Of pago) From {otro})
