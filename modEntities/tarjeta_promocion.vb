@@ -16,6 +16,13 @@ Public Class tarjeta_promocion
     Public Property tope_cliente As Decimal
     Public Property tope_comercio As Decimal
 
+    ''' <summary>The customer's cap, shown in FrmTarjetaPromocion's "Tope" column.</summary>
+    Public ReadOnly Property tope As Decimal
+        Get
+            Return tope_cliente
+        End Get
+    End Property
+
     Private _lst_TarjetaBancoPromocion As List(Of tarjeta_banco_promocion)
     Public Property lst_TarjetaBancoPromocion As List(Of tarjeta_banco_promocion)
         Get

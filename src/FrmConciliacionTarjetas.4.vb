@@ -244,4 +244,9 @@ Partial Public Class FrmConciliacionTarjetas
         End If
     End Sub
 
+    Private Sub FrmConciliacionTarjetas_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' As in FrmCupones: Mono validates every box on Close, and an empty box would cancel it.
+        e.Cancel = False
+    End Sub
+
 End Class

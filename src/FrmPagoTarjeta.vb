@@ -349,6 +349,7 @@ Public Class FrmPagoTarjeta
 
             ' The open batches offered are those of the posnet chosen.
             If cbxPosnet.SelectedValue <> Cls.Posnet.id Then Cls.lstLotes = CType(cbxPosnet.SelectedItem, posnet).LotesAbierto
+            cbxLote.DataSource = Cls.lstLotes
             Cls.Posnet = cbxPosnet.SelectedItem
             ' The plans offered are those valid at this posnet's locality.
             cbxBanco_SelectedValueChanged(sender, e)
@@ -619,6 +620,11 @@ Public Class FrmPagoTarjeta
     Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
         Me.DialogResult = DialogResult.Cancel
         Close()
+    End Sub
+
+    Private Sub FrmPagoTarjeta_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' As in FrmCupones: Mono validates every box on Close, and an empty box would cancel it.
+        e.Cancel = False
     End Sub
 
 End Class

@@ -107,4 +107,9 @@ Public Class FrmTarjetaCuponGasto
         If e.KeyChar = Chr(Keys.Enter) Then btnAceptar_Click(Nothing, Nothing)
     End Sub
 
+    Private Sub FrmTarjetaCuponGasto_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' As in FrmCupones: Mono validates every box on Close, and an empty box would cancel it.
+        e.Cancel = False
+    End Sub
+
 End Class

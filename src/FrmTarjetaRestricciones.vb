@@ -193,4 +193,10 @@ Public Class FrmTarjetaRestricciones
             End If
         End If
     End Sub
+
+    Private Sub FrmTarjetaRestricciones_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' As in FrmCupones: Mono validates every box on Close, and an empty box would cancel it.
+        e.Cancel = False
+    End Sub
+
 End Class

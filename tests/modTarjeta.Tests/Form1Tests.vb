@@ -51,6 +51,7 @@ Public Class Form1Tests
             Dim abierta = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType() Is b.Value)
             Assert.True(abierta IsNot Nothing, b.Key.Text & " no abrio " & b.Value.Name & " " & UltimoMensaje())
             abierta.Close()
+            Assert.True(abierta.IsDisposed, b.Value.Name & " no se cerro")
         Next
         frm.Close()
     End Sub

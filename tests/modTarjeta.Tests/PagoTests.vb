@@ -276,16 +276,20 @@ Public Class PagoTests
         p.PagoTarjeta.Lote_ = previo
         ClsEnumerados.Instancia = Nothing
         Dim llamado = p
-        ResponderLote(nroLote)
         Dim f As New FrmPagoTarjeta(ClsVariablesSesion.Instancia, p, False, 2000, New List(Of pago) From {otro})
         ' The caller's payment is left as it was given.
         Assert.Same(llamado, p)
         f.Show() : Esperar()
         f.cbxTarjeta.SelectedValue = d.t.id : Esperar(100)
+        f.cbxFormaPago.SelectedValue = 2 : Esperar()
+        ' The terminal chosen has no open batch: FrmLote is cancelled, and the other's batch is gone.
+        Respuestas.Enqueue(Sub(l) l.Close())
         f.cbxPosnet.SelectedValue = d.pos.id : Esperar(100)
+        Assert.Equal(0, f.cbxLote.Items.Count)
         ' With no bank, the plans offered are those valid at the terminal's locality.
         Assert.Equal({d.plan.id}, CType(f.cbxPlan.DataSource, List(Of tarjeta_cobro)).Select(Function(x) x.id).ToArray())
-        f.cbxFormaPago.SelectedValue = 2 : Esperar()
+        ResponderLote(nroLote)
+        f.btoNuevoLote.PerformClick() : Esperar()
         f.cbxBanco.SelectedValue = d.tb.id : Esperar(100)
         f.cbxPlan.SelectedValue = d.plan.id : Esperar(100)
         f.NUDCuotas.Value = 2

@@ -346,6 +346,8 @@ Public Class TarjetaTests
                               p.chkViernes.Checked = True
                               p.txtPorcentajeBanco.Text = "10"
                               p.txtPorcentajeTarjeta.Text = "5"
+                              p.txtTopeCliente.Text = "500"
+                              p.txtTopeComercio.Text = "1000"
                               Respuestas.Enqueue(Sub(d)
                                                      Dim g = DirectCast(d, FrmPromocionPercepciones)
                                                      Clic(g.dgvPercepciones, 0, Fila(g.dgvPercepciones, Function(x) CType(x, tarjeta_percepcion).id = iva.id))
@@ -361,6 +363,8 @@ Public Class TarjetaTests
                               p.btnGuardar.PerformClick()
                               p.cbxVigentes.SelectedIndex = 0
                               Elegir(p.dgvPromociones, Function(x) CType(x, tarjeta_promocion).nombre = nombre)
+                              ' "Tope" shows the customer's cap.
+                              Assert.Equal(500D, CDec(p.dgvPromociones.CurrentRow.Cells(p.colTope.Index).Value))
                               Respuestas.Enqueue(Sub(d) Combinar(d, "CALZADO"))
                               p.btnAdministrarCombinaciones.PerformClick()
                               p.btnCopiar.PerformClick()
