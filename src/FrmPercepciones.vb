@@ -229,4 +229,10 @@ Public Class FrmPercepciones
     End Sub
 
 #End Region
+
+    Private Sub FrmPercepciones_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' As in FrmCupones: Mono validates every box on Close, and an empty box would cancel it.
+        e.Cancel = False
+    End Sub
+
 End Class
