@@ -621,4 +621,10 @@ Public Class FrmTarjetaPromocion
         Habilitar(False)
         ErrorProvider1.Dispose()
     End Sub
+
+    Private Sub FrmTarjetaPromocion_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' As in FrmCupones: Mono validates every box on Close, and an empty box would cancel it.
+        e.Cancel = False
+    End Sub
+
 End Class

@@ -19,7 +19,7 @@ Public Class PagoTests
         Dim d As New DatosTarjeta
         d.t = New tarjeta With {.nombre = Unico("VISA"), .cuit = "20-12345678-6", .activo = True, .tipo = "CREDITO"}
         d.t.Insert(Nothing, Nothing)
-        d.plan = New tarjeta_cobro With {.tarjeta_id = d.t.id, .activo = True, .cuota = 3, .plan = "3 CUOTAS", .recargo = 10, .desde = Today.AddYears(-1), .hasta = Today.AddYears(50)}
+        d.plan = New tarjeta_cobro With {.tarjeta_id = d.t.id, .activo = True, .cuota = 3, .plan = "3 CUOTAS", .tipo = "DIAS", .pago_dias = 10, .recargo = 10, .desde = Today.AddYears(-1), .hasta = Today.AddYears(50)}
         d.plan.Insert(Nothing, Nothing)
         d.pos = New posnet With {.sucursal_id = 1, .localidad_id = 1, .nro_posnet = azar.Next(1, 99999), .descripcion = Unico("POS")}
         d.pos.Insert(Nothing, Nothing)

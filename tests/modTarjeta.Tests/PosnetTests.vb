@@ -126,7 +126,7 @@ Public Class PosnetTests
     Private Function CrearCupones(p As posnet, dia As Date, ParamArray controlados() As Boolean) As List(Of pago_tarjeta)
         Dim t As New tarjeta With {.nombre = Unico("TARJ"), .cuit = "20-12345678-6", .activo = True}
         t.Insert(Nothing, Nothing)
-        Dim tc As New tarjeta_cobro With {.tarjeta_id = t.id, .plan = "1 PAGO", .cuota = 1, .activo = True, .desde = Today.AddYears(-1), .hasta = Today.AddYears(50)}
+        Dim tc As New tarjeta_cobro With {.tarjeta_id = t.id, .plan = "1 PAGO", .cuota = 1, .tipo = "DIAS", .pago_dias = 10, .activo = True, .desde = Today.AddYears(-1), .hasta = Today.AddYears(50)}
         tc.Insert(Nothing, Nothing)
         Dim l As New lote With {.nro_lote = 1, .posnet_id = p.id, .fecha_apertura = dia}
         l.Insert(Nothing, Nothing)

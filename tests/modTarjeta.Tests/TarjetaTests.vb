@@ -387,6 +387,11 @@ Public Class TarjetaTests
         f.txtBuscar.Text = t2.nombre
         Esperar()
         Dim plan2 = NuevoPlan(f, 3, Unico("3 CUOTAS"))
+        ' With no promotion yet, the screen closes with its close box.
+        Promociones(f, t2, Sub(p)
+                               p.Close()
+                               If p.Visible Then p.Hide() : Throw New Exception("FrmTarjetaPromocion no se cerro")
+                           End Sub)
         Promociones(f, t2, Sub(p)
                                p.btnPegar.PerformClick()
                                p.btnGuardar.PerformClick()
