@@ -154,7 +154,7 @@ Public Class ClsPago_Tarjeta
     ''' </summary>
     Function FillDescuentos()
         'Separo descuentos segun la Percepcion
-        Return _lsttarjetaLiquidacionGastos.GroupBy(Function(tlg) tlg.tarjeta_percepcion_id,
+        Return lsttarjetaLiquidacionGastos.GroupBy(Function(tlg) tlg.tarjeta_percepcion_id,
                                                   Function(tlg) tlg,
                                                   Function(tarjeta_percepcion_id, a) New With {tarjeta_percepcion_id, .Group = a, .monto = a.Sum(Function(tlg) tlg.importe)}) _
                                     .Select(Function(a) New With {a.Group.First.Tarjeta_Percepcion.descripcion, a.monto}).ToList
