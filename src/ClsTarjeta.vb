@@ -738,9 +738,9 @@ Public Class ClsTarjeta
             Dim Tl As tarjeta_liquidacion_linea
             Dim TestOk As Boolean = True
             If importe > 0 Then
-                ' The amount is split evenly over the plans valid in the branch's locality. 1000
+                ' The amount is split evenly over the plans tested below. 1000
                 ' over 4 plans gives 250 per plan. When no amount is given, 100 per plan is used.
-                Dim cantplanes As Integer = lstTarjetasLiquidacion.Select(Function(tar) tar.lst_TarjetaCobro.FindAll(Function(x) x.v_valido(localidadId)).Count).Sum
+                Dim cantplanes As Integer = lstTarjetasLiquidacion.Select(Function(tar) tar.lst_TarjetaCobro.Count).Sum
                 importe = importe / cantplanes
             Else
                 importe = 100
@@ -1363,7 +1363,7 @@ Public Class ClsTarjeta
     ''' Unlike RemoveCuponAliquidar, this does not recalculate settlement costs.
     ''' </summary>
     Sub RemoveCuponToLiquidacion(ByVal tll As tarjeta_liquidacion_linea)
-        LstTarjetaLiquidacionGastos.RemoveAll(Function(x) x.Pago_Tarjeta Is tll)
+        LstTarjetaLiquidacionGastos.RemoveAll(Function(x) tll.Pago_tarjeta.lst_TarjetaCuponGastos.Contains(x))
         TarjetaLiquidacion.lst_TarjetaLiquidacionLinea.Remove(tll)
     End Sub
 
@@ -1729,7 +1729,7 @@ Public Class ClsTarjeta
                             rowTotales(col.ColumnName) = lstCupones.Sum(Function(x) x.v_importe_neto)
 
                         ElseIf col.ColumnName.ToLower.Contains("v_importe_") Then
-                            rowTotales(col.ColumnName) = lstCupones.Sum(Function(x) (x.lst_TarjetaCuponGastos.Where(Function(g) col.ColumnName.Contains(g.tarjeta_percepcion_id.ToString & g.Tarjeta_Percepcion.descripcion.ToLower.Replace(" ", ""))).Select(Function(g) g.importe).Sum))
+                            rowTotales(col.ColumnName) = lstCupones.Sum(Function(x) (x.lst_TarjetaCuponGastos.Where(Function(g) col.ColumnName = "v_importe_" & g.tarjeta_percepcion_id.ToString & g.Tarjeta_Percepcion.descripcion.ToLower.Replace(" ", "")).Select(Function(g) g.importe).Sum))
                         ElseIf col.ColumnName.ToLower.Contains("importe") Then
                             rowTotales(col.ColumnName) = lstCupones.Sum(Function(x) x.importe)
                         End If
