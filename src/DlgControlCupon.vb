@@ -148,18 +148,19 @@ Public Class DlgControlCupon
     Private Sub btnGuardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click
         If MessageBox.Show("¿Desea guardar los cambios?", "Atencion", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             ' Saving runs in one transaction. On success the screen returns to read-only and
-            ' batches are searched again. On any exception the transaction is rolled back and edit
-            ' mode stays open, so the changes can be retried.
+            ' batches are searched again. On any exception while saving the transaction is rolled
+            ' back and edit mode stays open, so the changes can be retried.
             Me.Cls.IniciarTrn()
             Try
                 Me.Cls.PersistirControl()
                 Me.Cls.gettrn.Commit()
-                CerrarTodo()
-                BuscarLotes(Nothing, Nothing)
             Catch ex As Exception
                 Me.Cls.gettrn.Rollback()
                 MessageBox.Show(ex.Message)
+                Exit Sub
             End Try
+            CerrarTodo()
+            BuscarLotes(Nothing, Nothing)
         End If
     End Sub
 
@@ -275,7 +276,7 @@ Public Class DlgControlCupon
     Private Sub txtBusLote_TextChanged(sender As Object, e As EventArgs) Handles txtBusLote.TextChanged
         If txtBusLote.Text.Trim <> "" Then
             Dim filasL = From r As DataGridViewRow In dgvLotes.Rows
-                            Where CType(r.DataBoundItem, lote).nro_lote.ToString Like txtBusLote.Text.ToLower
+                            Where CType(r.DataBoundItem, lote).nro_lote.ToString Like txtBusLote.Text.ToLower.Replace("[", "[[]")
             If filasL.Count > 0 Then
                 lstFilasL = filasL.ToList
                 dgvLotes.CurrentCell = lstFilasL.First.Cells(0)
@@ -308,7 +309,7 @@ Public Class DlgControlCupon
             ' A batch matches if any of its coupons matches. The text is then copied to the coupon
             ' search so the matching coupon is selected inside that batch.
             Dim filasC = From r As DataGridViewRow In dgvLotes.Rows
-                            Where CType(r.DataBoundItem, lote).lst_PagosTarjeta.Exists(Function(x) x.cupon.ToString Like txtBusCupon.Text.ToLower)
+                            Where CType(r.DataBoundItem, lote).lst_PagosTarjeta.Exists(Function(x) x.cupon.ToString Like txtBusCupon.Text.ToLower.Replace("[", "[[]"))
             If filasC.Count > 0 Then
                 lstFilasC = filasC.ToList
                 dgvLotes.CurrentCell = lstFilasC.First.Cells(0)
