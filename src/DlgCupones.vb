@@ -139,12 +139,12 @@ Public Class DlgCupones
 
             ' Tag holds a single pago_tarjeta here but a List(Of pago_tarjeta) in the multi-row
             ' branch, so callers must check its type.
-            If Not permitirSeleccionarNoControlados AndAlso Not CType(bgsCupones(bgsCupones.Position), pago_tarjeta).v_controlado Then
+            If Not permitirSeleccionarNoControlados AndAlso Not CType(dgvPagosTarj.SelectedRows(0).DataBoundItem, pago_tarjeta).v_controlado Then
                 MessageBox.Show("No se puede tomar el cupón porque no ha sido controlado aún.", "Atención", MessageBoxButtons.OK)
                 Exit Sub
             End If
 
-            Me.Tag = bgsCupones(bgsCupones.Position)
+            Me.Tag = dgvPagosTarj.SelectedRows(0).DataBoundItem
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
 
