@@ -172,8 +172,12 @@ resto:
                            MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
 
             ' The closing date and user are set on the bound batch object before the transaction
-            ' starts. On failure the transaction is rolled back and the error is shown.
+            ' starts. On failure the transaction is rolled back, the previous values are restored
+            ' and the error is shown.
             Cls.Lote = dgvLotes.CurrentRow.DataBoundItem
+            Dim fechaCierreAnt = Cls.Lote.fecha_cierre
+            Dim usuarioAnt = Cls.Lote.Usuario
+            Dim usuarioIdAnt = Cls.Lote.usuario_id
             Cls.Lote.fecha_cierre = ClsMain.FechaHora
             Cls.Lote.Usuario = ClsVariablesSesion.Instancia.Usuario
             Cls.Lote.usuario_id = ClsVariablesSesion.Instancia.Usuario.entidad_id
@@ -181,12 +185,16 @@ resto:
             Try
                 Cls.CerrarLote()
                 Cls.gettrn.Commit()
-                MessageBox.Show("Lote cerrado. Se actualizó la fecha de cobro de las tarjetas.")
-                BuscarLotes()
             Catch ex As Exception
                 Cls.gettrn.Rollback()
+                Cls.Lote.fecha_cierre = fechaCierreAnt
+                Cls.Lote.Usuario = usuarioAnt
+                Cls.Lote.usuario_id = usuarioIdAnt
                 MessageBox.Show(ex.Message)
+                Exit Sub
             End Try
+            MessageBox.Show("Lote cerrado. Se actualizó la fecha de cobro de las tarjetas.")
+            BuscarLotes()
         End If
     End Sub
 
