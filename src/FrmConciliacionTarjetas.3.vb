@@ -154,6 +154,7 @@ Partial Public Class FrmConciliacionTarjetas
     End Sub
 
     Private Sub btnModificarGastoLiq_Click(sender As Object, e As EventArgs) Handles btnModificarGastoLiq.Click
+        If dgvGastos.CurrentRow Is Nothing Then Exit Sub
         Dim tarjetaGasto As Object = dgvGastos.CurrentRow.DataBoundItem
         ' The row is late bound. The first positive id among percepcionId, gastoTipoId, ImpuertoID
         ' and ingresoTipoId decides which list is searched and which form opens, so the order of
