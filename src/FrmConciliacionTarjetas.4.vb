@@ -17,9 +17,9 @@ Partial Public Class FrmConciliacionTarjetas
             Dim resultado As IEnumerable(Of pago_tarjeta)
             ' Whichever grid the search panel sits in decides which list is searched.
             If pnlBuscarDisp.Parent Is dgvNoConciliados Then
-                ' Like treats ?, # and [ in the typed text as pattern characters, so the match is
-                ' a prefix pattern rather than a literal prefix.
-                resultado = Cls.lstCuponesDisponibles.Where(Function(c) c.cupon.ToString Like txtBuscarDisp.Text & "*")
+                ' Like treats ? and # in the typed text as pattern characters ([ is matched as itself),
+                ' so the match is a prefix pattern rather than a literal prefix.
+                resultado = Cls.lstCuponesDisponibles.Where(Function(c) c.cupon.ToString Like txtBuscarDisp.Text.Replace("[", "[[]") & "*")
                 If resultado.Count = 0 Then
                     ' When nothing matches, the selection is cleared and the text selected, so the
                     ' next keystroke replaces the search.
@@ -35,7 +35,7 @@ Partial Public Class FrmConciliacionTarjetas
                     Me.lblBuscadorDisp.Visible = False
                 End If
             Else
-                resultado = Cls.lstCuponesALiquidar.Where(Function(c) c.cupon.ToString Like txtBuscarDisp.Text & "*")
+                resultado = Cls.lstCuponesALiquidar.Where(Function(c) c.cupon.ToString Like txtBuscarDisp.Text.Replace("[", "[[]") & "*")
                 If resultado.Count = 0 Then
                     bgsALiquidar.Position = -1
                     dgvAConciliar.CurrentCell = Nothing
