@@ -57,6 +57,9 @@ Public Class FrmModificarLiquidacion
                     Catch ex As Exception
                         ' Any failure rolls back the whole transaction, and the dialog stays open.
                         .gettrn.Rollback()
+                        Cls.TarjetaLiquidacion.nro_liquidacion = copia_tarjeta_liq.nro_liquidacion
+                        Cls.TarjetaLiquidacion.fechapago = copia_tarjeta_liq.fechapago
+                        Cls.TarjetaLiquidacion.EstadoFila = copia_tarjeta_liq.EstadoFila
                         Windows.Forms.MessageBox.Show("Ha ocurrido un error al intentar Guardar la Liquidación." & vbCrLf & ex.Message, "Error Guardar", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
                     End Try
                 End With
@@ -76,6 +79,8 @@ Public Class FrmModificarLiquidacion
     Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
         If MessageBox.Show("¿Esta seguro que desea salir?", "Salir", MessageBoxButtons.YesNo) = DialogResult.Yes Then
             Me.Close()
+        Else
+            Me.DialogResult = Windows.Forms.DialogResult.None
         End If
     End Sub
 
