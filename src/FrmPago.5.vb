@@ -242,7 +242,7 @@ Partial Public Class FrmPago
                 End If
             End If
 
-            Me.lblSaldo.Text = String.Format("Saldo Cupo {0: c}", saldo)
+            Me.lblSaldo.Text = String.Format("Saldo Cupo {0:c}", saldo)
             Me.lblSaldo.Tag = saldo
         End If
         Activar(Me.GBCuentaCte, False)
