@@ -183,7 +183,6 @@ Partial Public Class FrmPago
 
     Private Sub pbxAutorizVencCtaCte_Click(sender As Object, e As EventArgs) Handles pbxAutorizVencCtaCte.Click
         If pbxAutorizVencCtaCte.Tag = "BLOQUEADO" Then
-            pbxAutorizVencCtaCte.Tag = "DESBLOQUEADO"
             Dim f As FrmAutorizar = New FrmAutorizar(ClsVariablesSesion.Instancia, "VENCIMIENTO CTA CTE SUPERIOR AL TOPE", "")
             ' Users with the permission unlock without the dialog. Others need FrmAutorizar to
             ' return OK. Unlocking lifts the cap to the picker's maximum.
@@ -194,7 +193,9 @@ DesbloquarCtacte:
                 dtpPrimerVencimiento.MaxDate = DateTimePicker.MaximumDateTime
                 ToolTip1.SetToolTip(pbxAutorizVencCtaCte, "Bloquear vencimientos superiores al tope")
                 pbxAutorizVencCtaCte.Image = My.Resources.Resources.lock_open
+                pbxAutorizVencCtaCte.Tag = "DESBLOQUEADO"
             End If
+            f.Dispose()
         Else
             BloquearVencimientoCtaCte()
         End If
