@@ -39,8 +39,10 @@ Public Class FrmPercepciones
             Dim x = (From i As modEntities.centro_costo In DirectCast(.DataSource, List(Of modEntities.centro_costo)) Select i.nombre Order By nombre.Length Descending)
             If x.Count > 0 Then
                 Dim maxProduct = x.First
-                Dim sz = Graphics.FromImage(New Bitmap(1, 1)).MeasureString(maxProduct, .Font)
-                .DropDownWidth = CInt(sz.Width + 30)   ' Ajuste final del ancho del cbx
+                Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp)
+                    Dim sz = g.MeasureString(maxProduct, .Font)
+                    .DropDownWidth = CInt(sz.Width + 30)   ' Ajuste final del ancho del cbx
+                End Using
             End If
         End With
 
@@ -188,6 +190,10 @@ Public Class FrmPercepciones
             Habilitar(False)
             cls.IniciarTrn()
             Dim ok As Boolean
+            Dim fxPrevio = cls.tarjetaPercepcion.fx_name
+            Dim descripcionPrevia = cls.tarjetaPercepcion.descripcion
+            Dim tipoPrevio = cls.tarjetaPercepcion.tipo
+            Dim centroCostoPrevio = cls.tarjetaPercepcion.centro_costo_id
             Try
                 With cls.tarjetaPercepcion
                     .fx_name = txtNombre.Text
@@ -212,6 +218,15 @@ Public Class FrmPercepciones
                 dgvPercepciones.DataSource = Nothing
                 dgvPercepciones.DataSource = Instancia.lst_tarjeta_percepcion
             Catch ex As Exception
+                If Not ok Then
+                    With cls.tarjetaPercepcion
+                        .fx_name = fxPrevio
+                        .descripcion = descripcionPrevia
+                        .tipo = tipoPrevio
+                        .centro_costo_id = centroCostoPrevio
+                    End With
+                    cls.gettrn.Rollback()
+                End If
                 Windows.Forms.MessageBox.Show(ex.Message)
             End Try
             If ok Then
