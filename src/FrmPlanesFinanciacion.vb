@@ -259,7 +259,7 @@ Public Class FrmPlanesFinanciacion
 
     Private Sub btnCombinaciones_Click(sender As Object, e As EventArgs) Handles btnVerCombinaciones.Click,
                                                                         btnAdministrarCombinaciones.Click
-        Dim frm As New Form
+        Dim frm As Form
         ' Opened from "Ver Combinaciones" the dialog is read-only; "Administrar" allows edits.
         Dim verSoloLectura As Boolean = sender Is btnVerCombinaciones
         frm = modPermisos.ClsPermisos.loadMForm(New modCuentas.FrmFormaPagoCombinacion(Cls.PlanesFinanciacion, verSoloLectura))
@@ -267,6 +267,7 @@ Public Class FrmPlanesFinanciacion
         ' assigned is cleared first.
         frm.MdiParent = Nothing
         frm.ShowDialog()
+        frm.Dispose()
 
         ' The list is dropped after the dialog closes and the icons are recomputed right after, so
         ' edits made in the dialog show in the grid.
