@@ -23,6 +23,7 @@ Public Class FrmPromocionPercepciones
         bgsPercepciones.DataSource = ClsEnumerados.Instancia.lst_tarjeta_percepcion.FindAll(Function(p) cls.lstTarjetaPercepcion.Exists(Function(x) x.id = p.id))
     End Sub
     Private Sub dgvPercepciones_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvPercepciones.CellClick
+        If e.RowIndex < 0 OrElse bgsPercepciones.Position < 0 Then Return
         Dim percepcion As tarjeta_percepcion = CType(bgsPercepciones(bgsPercepciones.Position), tarjeta_percepcion)
 
         ' The grid is read-only, so a click toggles the tick in code instead of the checkbox
@@ -42,7 +43,7 @@ Public Class FrmPromocionPercepciones
                     End If
                 Else
                     If tarjetaPromocionPercepcion.EstadoFila = "N" Then
-                        tarjetaPromocionPercepcion.EstadoFila = Nothing
+                        cls.TarjetaPromocion.lst_TarjetaPromocionPercepcion.Remove(tarjetaPromocionPercepcion)
                     Else
                         ' Existing links are marked "D", not removed from the list.
                         tarjetaPromocionPercepcion.EstadoFila = "D"
