@@ -119,9 +119,8 @@ Partial Public Class FrmTarjeta
                 If chkHastaCuenta.Checked Then
                     .hasta = dtpHastaCuenta.Value
                 Else
-                    ' A formula saved without an end date gets 1900-01-01. The grids only list
-                    ' formulas whose hasta is after today, so such a formula never shows up in
-                    ' them.
+                    ' A formula saved without an end date gets 1900-01-01, which the grids list as
+                    ' still in force.
                     .hasta = CDate("1900-01-01 00:00:00")
                 End If
                 .orden = NUDOrden.Value
@@ -192,7 +191,8 @@ Partial Public Class FrmTarjeta
         ' cancelled dialog leaves the combo as it was.
         If DR = Windows.Forms.DialogResult.OK Then
             ClsEnumerados.Instancia.lst_tarjeta_percepcion = Nothing
-            cbxPercepcion.DataSource = ClsEnumerados.Instancia.lst_tarjeta_percepcion
+            Dim filtro As String = If(calculoPor = "C", "CUPON", "LIQUIDACION")
+            cbxPercepcion.DataSource = (From p In ClsEnumerados.Instancia.lst_tarjeta_percepcion Where p.tipo.ToUpper.Contains(filtro)).ToList
         End If
     End Sub
 
@@ -244,8 +244,9 @@ Partial Public Class FrmTarjeta
             If Cls.Tarjeta.lst_Tarjeta.Count > 0 Then
                 bgsTarjetaCuenta.DataSource = Nothing
             Else
-                ' Only formulas still in force (hasta after today) are listed, sorted by orden.
-                bgsTarjetaCuenta.DataSource = (From tc As tarjeta_cuenta In Cls.TarjetaCobro.lst_TarjetaCuenta Where tc.hasta > ClsMain.FechaHoy Order By tc.orden).ToList
+                ' Only formulas still in force (hasta after today, or no end date) are listed, sorted
+                ' by orden.
+                bgsTarjetaCuenta.DataSource = (From tc As tarjeta_cuenta In Cls.TarjetaCobro.lst_TarjetaCuenta Where tc.hasta > ClsMain.FechaHoy OrElse tc.hasta = CDate("1900-01-01 00:00:00") Order By tc.orden).ToList
             End If
             bgsTarjetaCuenta.ResetBindings(False)
             PintarGrillaFormulas()
@@ -270,7 +271,7 @@ Partial Public Class FrmTarjeta
             lklFormulasCupon.LinkColor = colorRes2
             lklFormulasCupon.BackColor = colorGris
 
-            bgsTarjetaCuenta.DataSource = (From tc As tarjeta_cuenta In Cls.Tarjeta.lst_TarjetaCuenta Where tc.hasta > ClsMain.FechaHoy Order By tc.orden).ToList
+            bgsTarjetaCuenta.DataSource = (From tc As tarjeta_cuenta In Cls.Tarjeta.lst_TarjetaCuenta Where tc.hasta > ClsMain.FechaHoy OrElse tc.hasta = CDate("1900-01-01 00:00:00") Order By tc.orden).ToList
             bgsTarjetaCuenta.ResetBindings(False)
             PintarGrillaFormulas()
         End If
