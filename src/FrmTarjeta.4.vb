@@ -22,7 +22,7 @@ Partial Public Class FrmTarjeta
                 cbxTarjetaPadre.SelectedValue = .padre_id
 
                 chkActiva.Checked = .activo
-                If .cuenta_id <> 0 Then txtCuenta.Text = .Cuenta.descripcion
+                If .cuenta_id <> 0 Then txtCuenta.Text = .Cuenta.descripcion Else txtCuenta.Text = ""
                 txtCuit.Text = .cuit
                 lblBancos.Text = .v_bancos
                 lblNrosComercio.Text = .v_nrosComercio
@@ -235,7 +235,9 @@ Partial Public Class FrmTarjeta
     End Sub
 
     Private Sub chkFormulasValidas_CheckedChanged(sender As Object, e As EventArgs) Handles chkFormulasValidas.CheckedChanged
-        If calculoPor = "C" Then
+        If calculoPor = "C" AndAlso dgvTarjetaCobro.SelectedRows.Count = 0 Then
+            bgsTarjetaCuenta.DataSource = Nothing
+        ElseIf calculoPor = "C" Then
 
             ' In "C" mode the list comes from the selected plan, Cls.TarjetaCobro. That field is
             ' assigned only in dgvTarjetaCobro_SelectionChanged.
@@ -334,12 +336,16 @@ Partial Public Class FrmTarjeta
         }
 
         ' InputBox returns "" on Cancel, so nothing is shown then. Date.Parse follows the current
-        ' culture rather than the format given in the prompt, and text it cannot read raises
-        ' FormatException.
+        ' culture rather than the format given in the prompt, and text it cannot read asks
+        ' again.
         Dim r As String = InputBox("Indique la fecha del cupón, en el formato ""dd/mm/aa""", "Fecha de cupón", FechaHoy.ToShortDateString)
+        Dim d As Date
+        Do While r <> "" AndAlso Not Date.TryParse(r, d)
+            r = InputBox("Indique la fecha del cupón, en el formato ""dd/mm/aa""", "Fecha de cupón", FechaHoy.ToShortDateString)
+        Loop
 
         If r <> "" Then
-            j.fecha = Date.Parse(r)
+            j.fecha = d
             Call MessageBox.Show("La fecha del cupón es " & j.fecha.ToShortDateString & ". La fecha de Cobro es: " & j.FechadeCobro.ToString)
         End If
     End Sub
