@@ -286,6 +286,8 @@ Public Class FrmTarjetaComercio
     End Sub
 
     Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
+        ' Posnet links ticked or unticked while editing are read again as they are stored.
+        cls.TarjetaComercio.lst_TarjetacomercioPosnet = Nothing
         Habilitar(False)
         LimpiarComercio()
         dgvComercios_SelectionChanged(Nothing, Nothing)
