@@ -28,7 +28,7 @@ Public Class FrmTarjetaLiquidacionGastos
         If lblImporteTotal.Visible Then
             ' Only exact TextBox types are summed, so the total label in the same panel is
             ' skipped. An empty box counts as 0 while typing.
-            lblImporteTotal.Text = spcTodo.Panel2.Controls.Cast(Of Object).Where(Function(c) c.GetType = GetType(TextBox)).Select(Function(c) If(CType(c, TextBox).TextLength = 0, 0D, CDec(CType(c, TextBox).Text))).Sum.ToString
+            lblImporteTotal.Text = spcTodo.Panel2.Controls.Cast(Of Object).Where(Function(c) c.GetType = GetType(TextBox)).Select(Function(c) If(Not IsNumeric(CType(c, TextBox).Text), 0D, CDec(CType(c, TextBox).Text))).Sum.ToString
 
         End If
     End Sub
@@ -40,9 +40,9 @@ Public Class FrmTarjetaLiquidacionGastos
     Private Sub txt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
 
         With CType(sender, System.Windows.Forms.TextBox)
-            ' CDec cannot convert an empty string, so an emptied box becomes "0" when it loses
-            ' focus.
-            If .TextLength = 0 Then .Text = "0"
+            ' CDec cannot convert an empty or non-numeric string, so such a box becomes "0" when
+            ' it loses focus.
+            If Not IsNumeric(.Text) Then .Text = "0"
 
         End With
 
