@@ -161,6 +161,7 @@ Public Class FrmTarjetaPromocion
         ' Uses the same "n %" format as txtPorcentajes_TextChanged.
         lblPorcentajeTotal.Text = "0 %"
         txtTopeCliente.Text = "0"
+        txtTopeComercio.Text = "0"
         lblPercepciones.Text = "(Buscar percepciones)"
         chkSinInteres.Checked = False
         colPlanSinPercepcion.Visible = False
@@ -367,6 +368,7 @@ Public Class FrmTarjetaPromocion
             bgsPlanes.ResetBindings(False)
             lblPercepciones.Text = cls.TarjetaPromocion.v_PercepcionesNoaplican
         End If
+        FrmPromPercep.Dispose()
     End Sub
 
     Private Sub dgvBancos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvBancos.CellClick
@@ -532,7 +534,7 @@ Public Class FrmTarjetaPromocion
     Private Sub btnCombinaciones_Click(sender As Object, e As EventArgs) Handles btnVerCombinaciones.Click,
                                                                                  btnAdministrarCombinaciones.Click
 
-        Dim hijo As New Form
+        Dim hijo As Form
         ' Both menu items open the same form; only Ver Combinaciones opens it read-only.
         Dim soloLectura As Boolean = sender Is btnVerCombinaciones
 
@@ -541,6 +543,7 @@ Public Class FrmTarjetaPromocion
         ' ShowDialog.
         hijo.MdiParent = Nothing
         hijo.ShowDialog()
+        hijo.Dispose()
 
     End Sub
 
