@@ -178,8 +178,8 @@ Public Class FrmTarjetaRestricciones
                     ' it.
                     Cls.TarjetaRestriccion.EstadoFila = "D"c
                     Cls.PersistirTarjetaRestriccion()
-                    s = True
                     Cls.gettrn.Commit()
+                    s = True
                 Catch ex As Exception
                     Cls.gettrn.Rollback()
                     MessageBox.Show(ex.Message)
