@@ -189,6 +189,7 @@ Partial Public Class FrmPago
             txtLote.Text = Cls.Lote.nro_lote
             Cls.Posnet.lst_Lote.Add(Cls.Lote)
         End If
+        frmNuevoLote.Dispose()
     End Sub
 
 #End Region
@@ -214,6 +215,7 @@ Partial Public Class FrmPago
                 Cls.Pago.v_lst_Billete = formBilletes.Tag
                 erpError.SetError(lklBilletes, Nothing)
             End If
+            formBilletes.Dispose()
         End With
     End Sub
 
@@ -410,7 +412,7 @@ Partial Public Class FrmPago
     Private Sub dgvPlanesFinanciacion_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvPlanesFinanciacion.KeyDown
         If e.KeyCode = Keys.Enter Then
             btnAceptar_Click(Nothing, Nothing)
-            e.SuppressKeyPress = False
+            e.SuppressKeyPress = True
         End If
     End Sub
 
@@ -456,7 +458,7 @@ Partial Public Class FrmPago
             giftCardConsultada = giftCard
             ' The amount is capped at the card balance: balance 500 with 800 typed gives 500, with
             ' 300 typed gives 300; non-numeric text uses the balance.
-            Dim importeDisponible As Decimal = Math.Min(giftCard.saldo, CDec(IIf(IsNumeric(txtImporte.Text), CDec(txtImporte.Text), giftCard.saldo)))
+            Dim importeDisponible As Decimal = Math.Min(giftCard.saldo, If(IsNumeric(txtImporte.Text), CDec(txtImporte.Text), giftCard.saldo))
             ' A zero balance leaves the typed amount unchanged. Setting the text fires
             ' txtImporte_TextChanged and its recalculations.
             If importeDisponible > 0 Then txtImporte.Text = importeDisponible
