@@ -436,6 +436,7 @@ Public Class FrmPagoTarjeta
             lblLoteNro.Text = Cls.Lote.nro_lote
 
         End If
+        frm.Dispose()
 
     End Sub
 
