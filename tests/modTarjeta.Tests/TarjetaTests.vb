@@ -220,6 +220,8 @@ Public Class TarjetaTests
 
         ' J14: a plan with formulas is deactivated instead of deleted.
         Enlace(f.lklFormulasCupon)
+        ' The plan's formula, saved without an end date, is still listed.
+        Assert.Equal({formulas(0).id}, f.dgvTarjetaCuenta.Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, tarjeta_cuenta).id))
         Elegir(f.dgvTarjetaCobro, Function(x) CType(x, tarjeta_cobro).id = plan1.id)
         f.btnBorrarPlan.PerformClick()
         Assert.False(tarjeta_cobro.FillById(plan1.id, Nothing).activo)
@@ -248,6 +250,12 @@ Public Class TarjetaTests
                                For Each id In posnets
                                    Clic(c.dgvPosnets, c.colPosnetCheck.Index, Fila(c.dgvPosnets, Function(p) CType(p, posnet).id = id))
                                Next
+                               c.btnGuardar.PerformClick()
+                               ' A terminal unticked while modifying, then cancelled, keeps its link on the next save.
+                               c.btnModificar.PerformClick()
+                               Clic(c.dgvPosnets, c.colPosnetCheck.Index, Fila(c.dgvPosnets, Function(p) CType(p, posnet).id = posnets(0)))
+                               c.btnCancelar.PerformClick()
+                               c.btnModificar.PerformClick()
                                c.btnGuardar.PerformClick()
                                visto = c.dgvComercios.Rows(0).Cells(c.colNroComercio.Index).Value
                                c.Close()
