@@ -223,6 +223,17 @@ Public Class TarjetaTests
         ' The plan's formula, saved without an end date, is still listed.
         Assert.Equal({formulas(0).id}, f.dgvTarjetaCuenta.Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, tarjeta_cuenta).id))
         Elegir(f.dgvTarjetaCobro, Function(x) CType(x, tarjeta_cobro).id = plan1.id)
+        ' The card's test also runs when no plan is in force today.
+        f.btnModificarPlan.PerformClick()
+        f.dtpDesdeVigencia.Value = Today.AddDays(-10)
+        f.dtpHastaVigencia.Value = Today.AddDays(-1)
+        f.btnGuardarPlan.PerformClick()
+        Respuestas.Enqueue(Sub(d) Contestar(d, "1000"))
+        f.btnTestTarjeta.PerformClick()
+        Esperar()
+        Assert.StartsWith("La liquidación es por un total de 1000", UltimoMensaje())
+        f.chkPlanesValidos.Checked = True
+        Elegir(f.dgvTarjetaCobro, Function(x) CType(x, tarjeta_cobro).id = plan1.id)
         f.btnBorrarPlan.PerformClick()
         Assert.False(tarjeta_cobro.FillById(plan1.id, Nothing).activo)
         f.Close()
