@@ -6,7 +6,7 @@ Partial Public Class FrmPago
     Inherits System.Windows.Forms.Form
 
 #Region "Declaraciones"
-    ' lst_pagosTarj, cuotasCCxDef, Conciliado and ComprobanteFormaPago are declared once, in FrmPago.3.vb.
+    ' lst_pagosTarj, cuotasCCxDef, Conciliado and ComprobanteFormaPago are declared once, in FrmPago.Constructores.vb.
 #End Region
 #Region "constructores"
 
