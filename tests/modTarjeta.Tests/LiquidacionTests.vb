@@ -2,7 +2,7 @@ Imports modEntities
 Imports modTarjeta
 Imports Xunit
 
-''' <summary>J20–J23: making a card settlement in FrmConciliacionTarjetas and its dialogs.</summary>
+''' <summary>Making a card settlement in FrmConciliacionTarjetas and its dialogs.</summary>
 Public Class LiquidacionTests
     Private ReadOnly conn As MySql.Data.MySqlClient.MySqlConnection
 
@@ -137,7 +137,7 @@ Public Class LiquidacionTests
     End Sub
 
     <Fact>
-    Public Sub J20_EligeCuponesYCalculaGastos()
+    Public Sub EligeCuponesYCalculaGastos()
         Dim d = NuevosDatos()
         Dim frm = Abrir(d)
         Assert.Equal(5, frm.dgvNoConciliados.Rows.Count) ' four coupons and the totals row
@@ -155,7 +155,7 @@ Public Class LiquidacionTests
     End Sub
 
     <Fact>
-    Public Sub J21_CambiaPromocionGastosYAcreditaciones()
+    Public Sub CambiaPromocionGastosYAcreditaciones()
         Dim d = NuevosDatos()
         Dim frm = Abrir(d)
         ElegirCupones(frm)
@@ -235,7 +235,7 @@ Public Class LiquidacionTests
     End Sub
 
     <Fact>
-    Public Sub J22_J23_PagaGuardaYExporta()
+    Public Sub PagaGuardaYExporta()
         Dim d = NuevosDatos()
         Dim frm = Abrir(d)
         ElegirCupones(frm)

@@ -3,7 +3,7 @@ Imports modReportes
 Imports modTarjeta
 Imports Xunit
 
-''' <summary>J24–J25: the settlements list (FrmLiquidaciones) and what it opens.</summary>
+''' <summary>The settlements list (FrmLiquidaciones) and what it opens.</summary>
 Public Class LiquidacionesTests
     Private ReadOnly conn As MySql.Data.MySqlClient.MySqlConnection
 
@@ -96,7 +96,7 @@ Public Class LiquidacionesTests
     End Function
 
     <Fact>
-    Public Sub J24_BuscaYMuestraCuponesGastosYPagos()
+    Public Sub BuscaYMuestraCuponesGastosYPagos()
         Dim c = NuevoComercio()
         Dim liq = Liquidar(c, "DEPOSITO", True)
         Dim sinCheque = Liquidar(c, "CHEQUE TERCERO", False)
@@ -126,7 +126,7 @@ Public Class LiquidacionesTests
     End Sub
 
     <Fact>
-    Public Sub J25_CargaChequeALaLiquidacionSinPago()
+    Public Sub CargaChequeALaLiquidacionSinPago()
         Dim c = NuevoComercio()
         Dim liq = Liquidar(c, "CHEQUE TERCERO", False)
         Dim frm = Abrir(c.Tarjeta.id)
@@ -159,7 +159,7 @@ Public Class LiquidacionesTests
     End Sub
 
     <Fact>
-    Public Sub J25_ImprimeResumenYAsiento()
+    Public Sub ImprimeResumenYAsiento()
         Dim c = NuevoComercio()
         Dim liq = Liquidar(c, "DEPOSITO", True)
         Liquidar(c, "DEPOSITO", True)
@@ -184,7 +184,7 @@ Public Class LiquidacionesTests
     End Sub
 
     <Fact>
-    Public Sub J25_AjusteDelPeriodo()
+    Public Sub AjusteDelPeriodo()
         Dim c = NuevoComercio()
         Liquidar(c, "DEPOSITO", True)
         Dim frm = Abrir(c.Tarjeta.id)
@@ -202,7 +202,7 @@ Public Class LiquidacionesTests
     End Sub
 
     <Fact>
-    Public Sub J25_ModificaNumeroYFechaDePago()
+    Public Sub ModificaNumeroYFechaDePago()
         Dim c = NuevoComercio()
         Dim liq = Liquidar(c, "DEPOSITO", True)
         ' A cost on the coupon gives the coupons grid a column of its own.
@@ -243,7 +243,7 @@ Public Class LiquidacionesTests
     End Sub
 
     <Fact>
-    Public Sub J25_EliminaLiquidacionYLiberaCupones()
+    Public Sub EliminaLiquidacionYLiberaCupones()
         Dim c = NuevoComercio()
         Dim liq = Liquidar(c, "DEPOSITO", True)
         Dim cupon = liq.lst_TarjetaLiquidacionLinea.Single().Pago_tarjeta

@@ -3,7 +3,7 @@ Imports modEntities
 Imports modTarjeta
 Imports Xunit
 
-''' <summary>J5–J7: batches (DlgLotes), coupons entered by hand (FrmCupones) and coupon control (DlgControlCupon).</summary>
+''' <summary>Batches (DlgLotes), coupons entered by hand (FrmCupones) and coupon control (DlgControlCupon).</summary>
 Public Class LoteTests
     Private Shared ReadOnly azar As New Random()
 
@@ -82,7 +82,7 @@ Public Class LoteTests
     End Function
 
     ''' <summary>
-    ''' J6 and J5: coupons of a new batch and then of that batch entered from DlgLotes (a repeated number
+    ''' Coupons of a new batch and then of that batch entered from DlgLotes (a repeated number
     ''' is refused), and a coupon moved to another card with "Modificar Cupon".
     ''' </summary>
     <Fact>
@@ -143,7 +143,7 @@ Public Class LoteTests
         Assert.True(dlg.IsDisposed)
     End Sub
 
-    ''' <summary>J5: an open batch gets a coupon from DlgLotes and is closed: closing date, user and due dates.</summary>
+    ''' <summary>An open batch gets a coupon from DlgLotes and is closed: closing date, user and due dates.</summary>
     <Fact>
     Public Sub CerrarLote()
         Dim a = CrearTarjeta(3)
@@ -187,7 +187,7 @@ Public Class LoteTests
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dlg.dgvPagosTarj, {New DataGridViewCellEventArgs(dlg.controladoDataGridView.Index, r.Index)})
     End Sub
 
-    ''' <summary>J7: two coupons marked and one unmarked, a coupon found by number, saved; the marks stay after reopening.</summary>
+    ''' <summary>Two coupons marked and one unmarked, a coupon found by number, saved; the marks stay after reopening.</summary>
     <Fact>
     Public Sub ControlDeCupones()
         Dim a = CrearTarjeta(3)

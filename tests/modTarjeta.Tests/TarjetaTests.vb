@@ -52,7 +52,7 @@ Public Class TarjetaTests
     End Function
 
     <Fact>
-    Public Sub J10_J11_CrearBuscarYModificarTarjetaConBancos()
+    Public Sub CrearBuscarYModificarTarjetaConBancos()
         Conectar()
         Dim f = AbrirTarjeta()
         Assert.Equal(174, f.txtBuscar.Bounds.Width)
@@ -149,7 +149,7 @@ Public Class TarjetaTests
     End Sub
 
     <Fact>
-    Public Sub J14_J15_J16_J17_PlanesFormulasRestriccionYPruebas()
+    Public Sub PlanesFormulasRestriccionYPruebas()
         Conectar()
         Dim com = Percepcion("CUPON"), iva = Percepcion("CUPON"), liq = Percepcion("LIQUIDACION"), liq2 = Percepcion("LIQUIDACION")
         ClsEnumerados.Instancia.lst_tarjeta_percepcion = Nothing
@@ -158,7 +158,7 @@ Public Class TarjetaTests
         f.txtBuscar.Text = t.nombre
         Esperar()
 
-        ' J14: a plan with a locality, one with a surcharge; the one with nothing attached, on the last row, is deleted.
+        ' A plan with a locality, one with a surcharge; the one with nothing attached, on the last row, is deleted.
         Dim plan1 = NuevoPlan(f, 6, Unico("6 CUOTAS"))
         Assert.Equal(1, plan1.localidad_id)
         Dim plan3 = NuevoPlan(f, 9, Unico("9 CUOTAS"), "10")
@@ -169,7 +169,7 @@ Public Class TarjetaTests
         f.btnBorrarPlan.PerformClick()
         Assert.Empty(tarjeta_cobro.FillList("id = @p0", Nothing, plan3.id))
 
-        ' J15: coupon formulas through the operand menu; the second uses the first concept.
+        ' Coupon formulas through the operand menu; the second uses the first concept.
         Elegir(f.dgvTarjetaCobro, Function(x) CType(x, tarjeta_cobro).id = plan1.id)
         NuevaFormula(f, com, 1, 0, "*2/100")
         Assert.Contains("registrada con éxito", UltimoMensaje())
@@ -177,7 +177,7 @@ Public Class TarjetaTests
         Dim formulas = tarjeta_cuenta.FillList("tarjeta_cobro_id = @p0 ORDER BY orden", Nothing, plan1.id)
         Assert.Equal({"[importe_cupon]*2/100", com.fx_name & "*21/100"}, formulas.Select(Function(x) x.formula))
 
-        ' J17: a restriction on the second formula.
+        ' A restriction on the second formula.
         Elegir(f.dgvTarjetaCuenta, Function(x) CType(x, tarjeta_cuenta).id = formulas(1).id)
         Respuestas.Enqueue(Sub(d)
                                Dim r = DirectCast(d, FrmTarjetaRestricciones)
@@ -192,7 +192,7 @@ Public Class TarjetaTests
         Dim res = tarjeta_restriccion.FillList("tarjeta_cuenta_id = @p0", Nothing, formulas(1).id).Single()
         Assert.Equal("MAYOR", res.condicion)
 
-        ' J16: the plan's test lists each computed cost.
+        ' The plan's test lists each computed cost.
         Respuestas.Enqueue(Sub(d) Contestar(d, "1000"))
         f.EjecutarTestDelPlanToolStripMenuItem.PerformClick()
         Esperar()
@@ -218,7 +218,7 @@ Public Class TarjetaTests
         f.btnBorrarFormula.PerformClick()
         Assert.Single(tarjeta_cuenta.FillList("tarjeta_id = @p0", Nothing, t.id))
 
-        ' J14: a plan with formulas is deactivated instead of deleted.
+        ' A plan with formulas is deactivated instead of deleted.
         Enlace(f.lklFormulasCupon)
         ' The plan's formula, saved without an end date, is still listed.
         Assert.Equal({formulas(0).id}, f.dgvTarjetaCuenta.Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, tarjeta_cuenta).id))
@@ -240,7 +240,7 @@ Public Class TarjetaTests
     End Sub
 
     <Fact>
-    Public Sub J12_NumeroDeComercioConDosTerminales()
+    Public Sub NumeroDeComercioConDosTerminales()
         Conectar()
         Dim posnets = Enumerable.Range(0, 2).Select(Function(i)
                                                         Dim p As New posnet With {.descripcion = Unico("POS"), .sucursal_id = 1, .localidad_id = 1, .nro_posnet = 100 + i}
@@ -283,7 +283,7 @@ Public Class TarjetaTests
     End Sub
 
     <Fact>
-    Public Sub J18_PercepcionConNombreEntreCorchetes()
+    Public Sub PercepcionConNombreEntreCorchetes()
         Conectar()
         Dim f As New FrmPercepciones
         f.Show()
@@ -341,7 +341,7 @@ Public Class TarjetaTests
     End Sub
 
     <Fact>
-    Public Sub J13_PromocionConBancoPlanExentoYComercio_CopiarYPegar()
+    Public Sub PromocionConBancoPlanExentoYComercio_CopiarYPegar()
         Conectar()
         Dim iva = Percepcion("CUPON")
         ClsEnumerados.Instancia.lst_tarjeta_percepcion = Nothing
@@ -424,7 +424,7 @@ Public Class TarjetaTests
     End Sub
 
     <Fact>
-    Public Sub J19_PlanDeFinanciacion()
+    Public Sub PlanDeFinanciacion()
         Conectar()
         Dim f As New FrmPlanesFinanciacion()
         f.Show()
