@@ -19,7 +19,7 @@ Public Class DlgBilletes
         Me.New(ClsVariablesSesion.Instancia, ImporteLimite, Mon, lstBlackList)
         lstSeleccion = lstBilletes
     End Sub
-    Private Sub GlgBilletes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub DlgBilletes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Only the designer columns, bound by DataPropertyName, are shown.
         dgvBilletes.AutoGenerateColumns = False
         ClsEstilo.AplicarEstilo(Me, ClsVariablesSesion.Instancia)

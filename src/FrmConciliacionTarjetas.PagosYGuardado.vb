@@ -152,7 +152,7 @@ Partial Public Class FrmConciliacionTarjetas
         End If
     End Sub
 
-    Private Sub tnGuardarClick(sender As Object, e As EventArgs) Handles btnGuardar.Click
+    Private Sub btnGuardarClick(sender As Object, e As EventArgs) Handles btnGuardar.Click
         ' ValidateChildren runs the payment total check before the confirmation appears. The
         ' dialog defaults to No. Math.Round(total, 2) here rounds halves to even, so 10.125 shows
         ' as 10.12.

@@ -7,7 +7,7 @@ Imports modEntities
 Public Class FrmModificarLiquidacion
 
     Private Cls As New ClsTarjeta
-    Private Sub FrmModificarRemito_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmModificarLiquidacion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         With Cls.TarjetaLiquidacion
             Me.txtNroLiqAct.Text = .nro_liquidacion.Trim
             Me.dtpVto.Value = .fechapago

@@ -108,7 +108,7 @@ Public Class FrmPercepciones
         End With
     End Sub
 
-    Private Sub dgvPercepcioness_SelectionChanged(sender As Object, e As EventArgs) Handles dgvPercepciones.SelectionChanged
+    Private Sub dgvPercepciones_SelectionChanged(sender As Object, e As EventArgs) Handles dgvPercepciones.SelectionChanged
         If Not dgvPercepciones.CurrentRow Is Nothing Then
             cls.tarjetaPercepcion = dgvPercepciones.CurrentRow.DataBoundItem
         Else
@@ -240,7 +240,7 @@ Public Class FrmPercepciones
     Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
         Habilitar(False)
         ' Reloads the editor from the current row, dropping unsaved text.
-        dgvPercepcioness_SelectionChanged(Nothing, Nothing)
+        dgvPercepciones_SelectionChanged(Nothing, Nothing)
     End Sub
 
 #End Region
