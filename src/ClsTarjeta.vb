@@ -1478,11 +1478,11 @@ Public Class ClsTarjeta
         Try
             Return (From tlg In TarjetaLiquidacion.lst_TarjetaLiquidacionGastos
                     Group By tarjeta_percepcion_id = tlg.tarjeta_percepcion_id Into Group
-                    Select descripcion = Group.First.v_percepcion, ingreso = 0D, egreso = Group.Sum(Function(x) x.importe), percepcionId = Group.First.tarjeta_percepcion_id, gastoTipoId = 0, ingresoTipoId = 0, ImpuertoID = 0). _
+                    Select descripcion = Group.First.v_percepcion, ingreso = 0D, egreso = Group.Sum(Function(x) x.importe), percepcionId = Group.First.tarjeta_percepcion_id, gastoTipoId = 0, ingresoTipoId = 0, ImpuestoID = 0). _
                     Union(From tlge In TarjetaLiquidacion.lst_TarjetaLiquidacionGastosExtra
-                          Select descripcion = If(tlge.gasto_tipo_id > 0, tlge.Gasto_tipo.descripcion, tlge.Impuesto.v_nombre), ingreso = 0D, egreso = tlge.importe, percepcionId = 0, gastoTipoId = tlge.gasto_tipo_id, ingresoTipoId = 0, ImpuertoID = tlge.impuesto_id). _
+                          Select descripcion = If(tlge.gasto_tipo_id > 0, tlge.Gasto_tipo.descripcion, tlge.Impuesto.v_nombre), ingreso = 0D, egreso = tlge.importe, percepcionId = 0, gastoTipoId = tlge.gasto_tipo_id, ingresoTipoId = 0, ImpuestoID = tlge.impuesto_id). _
                     Union(From tlia In TarjetaLiquidacion.lst_TarjetaLiquidacionAcreditacion
-                          Select descripcion = tlia.Ingreso_tipo.descripcion, ingreso = tlia.importe, egreso = 0D, percepcionId = 0, gastoTipoId = 0, ingresoTipoId = tlia.ingreso_tipo_id, ImpuertoID = 0).ToList
+                          Select descripcion = tlia.Ingreso_tipo.descripcion, ingreso = tlia.importe, egreso = 0D, percepcionId = 0, gastoTipoId = 0, ingresoTipoId = tlia.ingreso_tipo_id, ImpuestoID = 0).ToList
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -1603,7 +1603,7 @@ Public Class ClsTarjeta
         End If
 
         table.Rows.Clear()
-        QuitarColumansGastos(grilla)
+        QuitarColumnasGastos(grilla)
         Dim row As DataRow
 
         For Each p As pago_tarjeta In lstCupones.OrderBy(Function(x) x.fecha).ToList
@@ -1673,7 +1673,7 @@ Public Class ClsTarjeta
         table.Columns.Add("v_controlado", GetType(Boolean))
     End Sub
 
-    Sub QuitarColumansGastos(ByRef grilla As DataGridView)
+    Sub QuitarColumnasGastos(ByRef grilla As DataGridView)
         For Each col As DataGridViewColumn In grilla.Columns
             If col.Name.Contains("colImporte_") Then
                 col.Visible = False

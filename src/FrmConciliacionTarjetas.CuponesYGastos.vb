@@ -156,7 +156,7 @@ Partial Public Class FrmConciliacionTarjetas
     Private Sub btnModificarGastoLiq_Click(sender As Object, e As EventArgs) Handles btnModificarGastoLiq.Click
         If dgvGastos.CurrentRow Is Nothing Then Exit Sub
         Dim tarjetaGasto As Object = dgvGastos.CurrentRow.DataBoundItem
-        ' The row is late bound. The first positive id among percepcionId, gastoTipoId, ImpuertoID
+        ' The row is late bound. The first positive id among percepcionId, gastoTipoId, ImpuestoID
         ' and ingresoTipoId decides which list is searched and which form opens, so the order of
         ' these tests matters.
         If tarjetaGasto.percepcionId > 0 Then
@@ -179,8 +179,8 @@ Partial Public Class FrmConciliacionTarjetas
                 End If
             End If
 
-        ElseIf tarjetaGasto.ImpuertoID > 0 Then
-            Dim gasto_liq As tarjeta_liquidacion_gastos_extra = Cls.TarjetaLiquidacion.lst_TarjetaLiquidacionGastosExtra.Find(Function(c) c.impuesto_id = CType(tarjetaGasto.ImpuertoID, Integer))
+        ElseIf tarjetaGasto.ImpuestoID > 0 Then
+            Dim gasto_liq As tarjeta_liquidacion_gastos_extra = Cls.TarjetaLiquidacion.lst_TarjetaLiquidacionGastosExtra.Find(Function(c) c.impuesto_id = CType(tarjetaGasto.ImpuestoID, Integer))
             If gasto_liq IsNot Nothing Then
                 Dim frmTarjetaGastos As New FrmTarjetaLiquidacionGastoExtra(Nothing, Cls.TarjetaLiquidacion, gasto_liq)
                 If frmTarjetaGastos.ShowDialog = DialogResult.OK Then
