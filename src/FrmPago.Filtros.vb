@@ -21,7 +21,7 @@ Partial Public Class FrmPago
     End Function
 
     ''' <summary>The financing-plan row of the payment's instalments (Accept keeps the count, not the plan's id).</summary>
-    Private Function mVenc(r As DataGridViewRow) As Boolean
+    Private Function EsPlanDelPago(r As DataGridViewRow) As Boolean
         Return CType(r.DataBoundItem, planes_financiacion).cuota = Cls.Pago.PagoCtaCte.cuotas
     End Function
 

@@ -135,7 +135,7 @@ Partial Public Class FrmTarjeta
         chkMostrarPlanesInactivos.ForeColor = colorGris
 
     End Sub
-#Region "growVarius"
+#Region "Padres"
     Private Sub CargarPadres()
         ' The id 0 entry maps to padre_id = 0 on save, meaning the card has no parent.
         Dim sinDef As New tarjeta

@@ -181,28 +181,28 @@ Public Class FrmTarjetaComercio
         ' The grid is read-only, so the check flag is flipped here in code.
         If e.ColumnIndex = colPosnetCheck.Index Then
 
-            Dim polnet As posnet = dgvPosnets.CurrentRow.DataBoundItem
-            polnet.v_seleccionado = Not polnet.v_seleccionado
+            Dim pos As posnet = dgvPosnets.CurrentRow.DataBoundItem
+            pos.v_seleccionado = Not pos.v_seleccionado
 
-            If polnet.v_seleccionado Then
-                If Not polnet.baja Then
-                    cls.TarjetaComercioPosnet = cls.TarjetaComercio.lst_TarjetacomercioPosnet.Find(Function(x) x.posnet_id = polnet.id)
+            If pos.v_seleccionado Then
+                If Not pos.baja Then
+                    cls.TarjetaComercioPosnet = cls.TarjetaComercio.lst_TarjetacomercioPosnet.Find(Function(x) x.posnet_id = pos.id)
                     ' Re-checking a link marked 'D' clears its state instead of adding a second
                     ' link for the same posnet.
                     If cls.TarjetaComercioPosnet.EstadoFila = "D" Then
                         cls.TarjetaComercioPosnet.EstadoFila = Nothing
                     Else
-                        cls.TarjetaComercioPosnet.posnet_id = polnet.id
+                        cls.TarjetaComercioPosnet.posnet_id = pos.id
                         cls.TarjetaComercioPosnet.EstadoFila = "N"
 
                         cls.TarjetaComercio.lst_TarjetacomercioPosnet.Add(cls.TarjetaComercioPosnet)
                     End If
                 Else
-                    polnet.v_seleccionado = False
+                    pos.v_seleccionado = False
                     MessageBox.Show("No puede seleccionar un posnet que esta dado de baja", "Atencion", MessageBoxButtons.OK)
                 End If
             Else
-                cls.TarjetaComercioPosnet = cls.TarjetaComercio.lst_TarjetacomercioPosnet.Find(Function(x) x.posnet_id = polnet.id)
+                cls.TarjetaComercioPosnet = cls.TarjetaComercio.lst_TarjetacomercioPosnet.Find(Function(x) x.posnet_id = pos.id)
                 ' A link not yet saved ('N') is removed from the list. A saved link is marked 'D'
                 ' so that saving deletes it.
                 If cls.TarjetaComercioPosnet.EstadoFila = "N" Then
