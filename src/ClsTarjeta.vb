@@ -1884,10 +1884,9 @@ Public Class ClsTarjeta
                          Group By cuenta_id = l.cuenta_id, moneda_id = l.moneda_id Into Group
                          Select Group.First, v_Importe = Group.ToList.Sum(Function(x) x.debe - x.haber)).ToList
 
-            Dim li As New libro_diario
             ' The first loaded line of each group is reused and changed in memory. Only the lines
             ' the dialog returns through fa.Tag are inserted below.
-            li = cta.First
+            Dim li As libro_diario = cta.First
             li.debe = 0
             li.haber = 0
             li.Proceso = ProcAj

@@ -33,10 +33,9 @@ Public Class FrmModificarLiquidacion
         ' the confirmation is shown.
         If Me.ValidateChildren Then
             If Windows.Forms.MessageBox.Show("¿Esta seguro que desea Modificar la Liquidación Nro: " & Me.txtNroLiqAct.Text & "?", "Modificar Liquidación", Windows.Forms.MessageBoxButtons.YesNo, Windows.Forms.MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                Dim copia_tarjeta_liq As New tarjeta_liquidacion
                 ' Snapshot of the values before editing. ModificarLiquidacion receives it
                 ' alongside the edited object.
-                copia_tarjeta_liq = Cls.TarjetaLiquidacion.Clone
+                Dim copia_tarjeta_liq As tarjeta_liquidacion = Cls.TarjetaLiquidacion.Clone
 
                 Cls.TarjetaLiquidacion.nro_liquidacion = Me.txtNroLiqNuevo.Text
 

@@ -291,7 +291,7 @@ Partial Public Class FrmPago
                     txtBanco.Text = .ChequeMovimiento.Cheque.banco
 
                 ElseIf (.Forma_pago.tipo.ToUpper = "CTA CTE") Then
-                    Dim seleccionadas = dgvPlanesFinanciacion.Rows.Cast(Of Object).Select(Of DataGridViewRow)(Function(dr) dr).Where(AddressOf EsPlanDelPago)
+                    Dim seleccionadas = dgvPlanesFinanciacion.Rows.Cast(Of DataGridViewRow).Where(AddressOf EsPlanDelPago)
 
                     If seleccionadas.Count > 0 Then
                         Me.dgvPlanesFinanciacion.CurrentCell = seleccionadas.First.Cells(0)

@@ -51,8 +51,7 @@ Public Class FrmPercepciones
 
 #Region "BOTONES"
     Private Sub btnSelCuenta_Click(sender As Object, e As EventArgs) Handles btnSelCuenta.Click
-        Dim frm As Form = New Form
-        frm = New modCuentas.DlgCuenta()
+        Dim frm As Form = New modCuentas.DlgCuenta()
         frm.MdiParent = Nothing
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             With cls.tarjetaPercepcion

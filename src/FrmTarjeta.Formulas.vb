@@ -184,7 +184,6 @@ Partial Public Class FrmTarjeta
     End Sub
 
     Private Sub btnNuevaPercepcion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNuevaPercepcion.Click
-        Dim parent As New Form
         Dim frmPer As New FrmPercepciones With {.MdiParent = Nothing}
         Dim DR As DialogResult = frmPer.ShowDialog
         ' The percepción list is reloaded into the combo only when the dialog returns OK, so a
