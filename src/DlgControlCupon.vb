@@ -167,7 +167,7 @@ Public Class DlgControlCupon
     Private Sub dgvPagosTarj_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvPagosTarj.CellClick
         ' cmtCupon.Enabled serves as the edit-mode flag, so toggling only happens after Iniciar
         ' Control and only on the Control column.
-        If Me.dgvPagosTarj.CurrentRow IsNot Nothing AndAlso Me.cmtCupon.Enabled AndAlso e.ColumnIndex = Me.controladoDataGridView.Index Then
+        If Me.dgvPagosTarj.CurrentRow IsNot Nothing AndAlso Me.cmtCupon.Enabled AndAlso e.ColumnIndex = Me.controladoDataGridView.Index AndAlso e.RowIndex >= 0 Then
             With Me.Cls.PagoTarjeta
                 If Not .conciliado Then
                     If .v_controlado Then

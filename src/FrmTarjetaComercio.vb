@@ -179,7 +179,7 @@ Public Class FrmTarjetaComercio
 
     Private Sub dgvPosnets_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvPosnets.CellClick
         ' The grid is read-only, so the check flag is flipped here in code.
-        If e.ColumnIndex = colPosnetCheck.Index Then
+        If e.ColumnIndex = colPosnetCheck.Index AndAlso e.RowIndex >= 0 Then
 
             Dim pos As posnet = dgvPosnets.CurrentRow.DataBoundItem
             pos.v_seleccionado = Not pos.v_seleccionado

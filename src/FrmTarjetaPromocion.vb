@@ -372,7 +372,7 @@ Public Class FrmTarjetaPromocion
     End Sub
 
     Private Sub dgvBancos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvBancos.CellClick
-        If e.ColumnIndex = colBancoCheck.Index Then
+        If e.ColumnIndex = colBancoCheck.Index AndAlso e.RowIndex >= 0 Then
             Dim tb = CType(dgvBancos.CurrentRow.DataBoundItem, tarjeta_banco)
             tb.v_seleccionado = Not tb.v_seleccionado
             If tb.v_seleccionado Then
@@ -404,7 +404,7 @@ Public Class FrmTarjetaPromocion
     End Sub
 
     Private Sub dgvPlanes_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvPlanes.CellClick
-        If e.ColumnIndex = colPlanCheck.Index Then
+        If e.ColumnIndex = colPlanCheck.Index AndAlso e.RowIndex >= 0 Then
             Dim tc = CType(dgvPlanes.CurrentRow.DataBoundItem, tarjeta_cobro)
             ' The plan flagged as this promotion's default cannot be unticked until another
             ' promotion becomes the default for it.
@@ -480,7 +480,7 @@ Public Class FrmTarjetaPromocion
     End Sub
 
     Private Sub dgvComercios_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvComercios.CellClick
-        If e.ColumnIndex = colComCheck.Index Then
+        If e.ColumnIndex = colComCheck.Index AndAlso e.RowIndex >= 0 Then
             Dim tc = CType(dgvComercios.CurrentRow.DataBoundItem, tarjeta_comercio)
             tc.v_seleccionado = Not tc.v_seleccionado
             If tc.v_seleccionado Then
