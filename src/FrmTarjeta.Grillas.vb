@@ -335,8 +335,8 @@ Partial Public Class FrmTarjeta
             .fecha = FechaHoy
         }
 
-        ' InputBox returns "" on Cancel, so nothing is shown then. Date.Parse follows the current
-        ' culture rather than the format given in the prompt, and text it cannot read asks
+        ' InputBox returns "" on Cancel, so nothing is shown then. Date.TryParse follows the
+        ' current culture rather than the format given in the prompt, and text it cannot read asks
         ' again.
         Dim r As String = InputBox("Indique la fecha del cupón, en el formato ""dd/mm/aa""", "Fecha de cupón", FechaHoy.ToShortDateString)
         Dim d As Date

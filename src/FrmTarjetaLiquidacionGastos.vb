@@ -27,7 +27,7 @@ Public Class FrmTarjetaLiquidacionGastos
     Private Sub txt_TextChanged(sender As Object, e As EventArgs)
         If lblImporteTotal.Visible Then
             ' Only exact TextBox types are summed, so the total label in the same panel is
-            ' skipped. An empty box counts as 0 while typing.
+            ' skipped. A box that is not yet a number counts as 0 while typing.
             lblImporteTotal.Text = spcTodo.Panel2.Controls.Cast(Of Object).Where(Function(c) c.GetType = GetType(TextBox)).Select(Function(c) If(Not IsNumeric(CType(c, TextBox).Text), 0D, CDec(CType(c, TextBox).Text))).Sum.ToString
 
         End If
