@@ -111,7 +111,12 @@ Public Class FrmTarjetaLiquidacionGastoExtra
     End Sub
     Private Sub FrmTarjetaLiquidacionGastoExtra_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         If (e.KeyChar = ChrW(27)) Then btnCancelar_Click(Nothing, Nothing)
-        If e.KeyChar = ChrW(Keys.Enter) Then btnAceptar_Click(Nothing, Nothing)
+        ' Focus moves to Aceptar first, as with a click, so txtImporte_Leave turns an emptied
+        ' amount into "0" before it is read.
+        If e.KeyChar = ChrW(Keys.Enter) Then
+            btnAceptar.Select()
+            btnAceptar_Click(Nothing, Nothing)
+        End If
 
     End Sub
     ''' <summary>

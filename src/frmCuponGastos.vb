@@ -223,6 +223,9 @@ Public Class FrmCuponGastos
             btnCancelar_Click(Nothing, Nothing)
         End If
         If e.KeyChar = Chr(Keys.Enter) Then
+            ' Focus moves to Aceptar first, as with a click, so the row box being typed in runs
+            ' txt_Leave and its amount is written before the list is copied back.
+            btnAceptar.Select()
             btnAceptar_Click(Nothing, Nothing)
         End If
     End Sub

@@ -220,6 +220,17 @@ Public Class LiquidacionTests
         frm.btnModificarGastoLiq.PerformClick()
         Esperar()
         Assert.Equal("Modificar SELLADOS", titulo)
+        ' Enter in the emptied amount box keeps the entry at 0.
+        Respuestas.Enqueue(Sub(f)
+                               Dim g = DirectCast(f, FrmTarjetaLiquidacionGastoExtra)
+                               g.txtImporte.Focus()
+                               g.txtImporte.Text = ""
+                               GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New KeyPressEventArgs(ChrW(Keys.Enter))})
+                           End Sub)
+        frm.dgvGastos.CurrentCell = frm.dgvGastos.Rows(1).Cells(frm.colGastoPercepcion.Index)
+        frm.btnModificarGastoLiq.PerformClick()
+        Esperar()
+        Assert.Equal(String.Format("Total: {0:c}", 1300D - 81D + 10D), frm.lblTotal.Text)
         Respuestas.Enqueue(Sub(f)
                                Dim a = DirectCast(f, FrmTarjetaLiquidacionAcreditacion)
                                titulo = a.gbxAcreditacion.Text

@@ -265,5 +265,13 @@ Public Class LoteTests
         GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(txt, {EventArgs.Empty})
         g.btnAceptar.PerformClick()
         Assert.Equal(25D, pt.lst_TarjetaCuponGastos.Single().importe)
+        ' Enter pressed in a charge's box keeps the amount typed there.
+        g = New FrmCuponGastos(pt)
+        g.Show() : Esperar()
+        txt = g.spcTodo.Panel2.Controls.OfType(Of TextBox).Single(Function(x) x.Name = "txt" & perc.fx_name)
+        txt.Focus()
+        txt.Text = "30"
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New KeyPressEventArgs(ChrW(Keys.Enter))})
+        Assert.Equal(30D, pt.lst_TarjetaCuponGastos.Single().importe)
     End Sub
 End Class
